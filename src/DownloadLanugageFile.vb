@@ -1,0 +1,154 @@
+Public Class DownloadLanugageFile
+    Private ReadOnly _rr As New ArrayList()
+    Dim _ss, _lf As String
+    Private ReadOnly _fileDownloaders As New FileDownloader(False)
+
+    Private Sub DownloadLanugageFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            SelectLanguage.Items.Clear()
+            Dim downloader As New FileDownloader(False)
+            downloader.Files.Clear()
+            DownloadButton.Enabled = False
+            SelectLanguage.Enabled = False
+            CancelButton.Enabled = True
+            PictureBox1.Enabled = False
+            downloader.Files.Add(New FileDownloader.FileInfo("http://www.downloads.example/QuickPad Languages/Languages.ini"))
+            downloader.LocalDirectory = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\"
+            _lf = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name
+            AddHandler downloader.FileDownloadSucceeded, AddressOf LoadDownloadStarted
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name) Then
+                My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name)
+            End If
+            downloader.Start()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Sub LoadDownloadStarted()
+        Try
+            SelectLanguage.Items.Clear()
+            _rr.Clear()
+            Dim b() As String
+            b = ReadIni.GetAllKeysInIniFileSection("Languages", _lf)
+            For i = 0 To b.Length - 1
+                _ss = String.Format("{0:S}", b(i))
+                Dim k() As String = Split(_ss, "=")
+                SelectLanguage.Items.Add(k(0))
+                _rr.Add(k(1))
+            Next
+            SelectLanguage.SelectedIndex = 0
+            DownloadButton.Enabled = True
+            SelectLanguage.Enabled = True
+            CancelButton.Enabled = True
+            PictureBox1.Enabled = True
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Public Sub ProgressDone()
+        Try
+            CancelButton.Enabled = True
+            DownloadButton.Enabled = True
+            SelectLanguage.Enabled = True
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloaders.Files(0).Name) Then
+                My.MySettings.Default.LanguageFileLocation = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloaders.Files(0).Name
+            End If
+            My.MySettings.Default.UseLanguageFile = True
+            My.MySettings.Default.Save()
+            My.MySettings.Default.Reload()
+            LoadLanguage.LoadLanguageFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloaders.Files(0).Name)
+            Call Me.Close()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Private Sub DownloadButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadButton.Click
+        Try
+            _fileDownloaders.Files.Clear()
+            If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
+                My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
+            End If
+            _fileDownloaders.Files.Add(New FileDownloader.FileInfo(_rr(SelectLanguage.SelectedIndex).ToString()))
+            AddHandler _fileDownloaders.FileDownloadSucceeded, AddressOf ProgressDone
+            _fileDownloaders.LocalDirectory = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\"
+            If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
+                My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
+            End If
+            If _fileDownloaders.CanStart = True Then
+
+                If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
+                    My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
+                End If
+                _fileDownloaders.Start()
+            End If
+            DownloadButton.Enabled = False
+            SelectLanguage.Enabled = False
+            CancelButton.Enabled = False
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click
+        Try
+            Call Me.Close()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Private Sub PictureBox3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox3.Click
+        Try
+            CancelButton.PerformClick()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
+        Try
+            Call DownloadButton.PerformClick()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile = True Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle"))
+            Else
+                MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+End Class

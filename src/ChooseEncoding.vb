@@ -26,7 +26,7 @@ Public Class ChooseEncoding
         Try         
 
             If ComboBox1.SelectedIndex = 0 Then
-                Form1.Encoding = System.Text.Encoding.ASCII
+                Form1.Encoding = System.Text.Encoding.Default
                 My.MySettings.Default.LastEncoding = "ANSI"
                 ' Each setting is saved at once, so the choice persists even if the save dialog is
                 ' cancelled.
@@ -39,9 +39,9 @@ Public Class ChooseEncoding
                 My.MySettings.Default.Reload()
             ElseIf ComboBox1.SelectedIndex = 2 Then
                 Form1.Encoding = System.Text.Encoding.BigEndianUnicode
-                ' The stored text differs from the list item "Unicode big endian". Any code
-                ' reading LastEncoding must match this exact string.
-                My.MySettings.Default.LastEncoding = "Big endian unicode"
+                ' The stored text is the list item "Unicode big endian", which every reader of
+                ' LastEncoding compares with.
+                My.MySettings.Default.LastEncoding = "Unicode big endian"
                 My.MySettings.Default.Save()
                 My.MySettings.Default.Reload()
             ElseIf ComboBox1.SelectedIndex = 3 Then

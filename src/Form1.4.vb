@@ -124,7 +124,7 @@ Partial Public Class Form1
             Dim myWriter As New StreamWriter(Ps.FileName, False, Encoding.Default)
             Dim s As String
             ' The file holds the Encrypt output, never the plain text.
-            s = Encrypt(TextBox1.Text, "<encryption-key>")
+            s = Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY")
             myWriter.Write(s)
             myWriter.Close()
             ' The document counts as saved only after the write and close succeed. A failure skips

@@ -39,7 +39,7 @@ Partial Public Class Form1
             If Doclocation.EndsWith(".qpf") Then
                 Dim sw As New System.IO.StreamWriter(Doclocation, False, System.Text.Encoding.Default)
                 sw.AutoFlush = True
-                sw.Write(Encryptions.Encrypt(TextBox1.Text, "ENCRYPTION-KEY-PLACEHOLDER"))
+                sw.Write(Encryptions.Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY"))
                 sw.Close()
                 Modified = False
                 Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Doclocation))

@@ -63,7 +63,10 @@ Namespace LukeSw.Windows.Forms
                                                  window.Close()
                                              End Sub
                     strip.Controls.Add(button)
-                    If i = 0 AndAlso DefaultButton = VDialogDefaultButton.AcceptButton Then window.AcceptButton = button
+                    If i = 0 AndAlso DefaultButton = VDialogDefaultButton.AcceptButton Then
+                        window.AcceptButton = button
+                        window.ActiveControl = button
+                    End If
                 Next
                 If Sound = VDialogSound.Information Then Media.SystemSounds.Asterisk.Play()
                 window.ShowDialog(Owner)

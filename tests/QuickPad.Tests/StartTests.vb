@@ -1,0 +1,63 @@
+''' <summary>Starting QuickPad.exe with and without a file, and leaving it, in a process of its own.</summary>
+Public Class StartTests
+
+    Private Shared Function TempFile(ByVal name As String, ByVal text As String) As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        Dim file As String = Path.Combine(folder, name)
+        IO.File.WriteAllText(file, text)
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub StartsUntitledWithNoFile()
+        Using app As New Desktop()
+            app.Start()
+            Dim window As String = app.WaitWindow("QuickPad - Untitled")
+            app.Keys(window, "ctrl+a", "ctrl+c")
+            Assert.Equal("", app.Clipboard())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartsWithATextFileAndAQuickPadFile()
+        Using app As New Desktop()
+            app.Start(TempFile("notes.txt", "plain words here"))
+            Dim window As String = app.WaitWindow("QuickPad - notes")
+            app.Keys(window, "ctrl+a", "ctrl+c")
+            Assert.Equal("plain words here", app.Clipboard())
+        End Using
+        Using app As New Desktop()
+            app.Start(TempFile("secret.qpf", QuickPad.Encryptions.Encrypt("hidden text", "YOUR_ENCRYPTION_KEY")))
+            Dim window As String = app.WaitWindow("QuickPad - secret")
+            app.Keys(window, "ctrl+a", "ctrl+c")
+            Assert.Equal("hidden text", app.Clipboard())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AMissingFileGivesTheErrorBox()
+        Using app As New Desktop()
+            app.Start(Path.Combine(Path.GetTempPath(), "no-such-file.txt"))
+            app.WaitWindow("Error!")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExitAsksToSaveAModifiedDocument()
+        Using app As New Desktop()
+            app.Start()
+            Dim window As String = app.WaitWindow("QuickPad - Untitled")
+            app.Type(window, "unsaved")
+            app.Keys(window, "alt+F4")
+            Dim prompt As String = app.WaitWindow("Save Changes to 'Untitled'?")
+            app.Keys(prompt, "alt+c")
+            Threading.Thread.Sleep(1000)
+            Assert.False(app.Process.HasExited)
+            app.Keys(window, "alt+F4")
+            prompt = app.WaitWindow("Save Changes to 'Untitled'?")
+            app.Keys(prompt, "alt+d")
+            Assert.True(app.Process.WaitForExit(20000))
+        End Using
+    End Sub
+End Class

@@ -1,9 +1,44 @@
 Public Class About
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents AboutLabel As New System.Windows.Forms.Label
-    Friend WithEvents VersionLabel As New System.Windows.Forms.Label
-    Friend WithEvents PublisherLabel As New System.Windows.Forms.Label
-    Friend WithEvents BuildCountLabel As New System.Windows.Forms.Label
-    Friend WithEvents CloseButton As New System.Windows.Forms.Button
-    Friend WithEvents CheckforupdatesButton As New System.Windows.Forms.Button
+
+    Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            VersionValue.Text = My.Application.Info.Version.ToString()
+            PublisherValue.Text = Application.CompanyName
+            BuildValue.Text = My.Application.Info.Version.Build.ToString()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Private Sub CloseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+        Try
+            Me.Close()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    Private Sub CheckforupdatesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckforupdatesButton.Click
+        Try
+            Form1.CheckforupdatesMenu.PerformClick()
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
 End Class

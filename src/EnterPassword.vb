@@ -1,3 +1,3 @@
 Public Class EnterPassword
-    Inherits System.Windows.Forms.Form
+
 End Class

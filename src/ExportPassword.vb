@@ -1,3 +1,3 @@
 Public Class ExportPassword
-    Inherits System.Windows.Forms.Form
+
 End Class

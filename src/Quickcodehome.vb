@@ -1,3 +1,3 @@
 Public Class Quickcodehome
-    Inherits System.Windows.Forms.Form
+
 End Class

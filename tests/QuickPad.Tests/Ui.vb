@@ -44,19 +44,40 @@ Public Module Ui
         ready.WaitOne()
     End Sub
 
-    ''' <summary>Runs the action on the UI thread and rethrows what it throws.</summary>
+    ''' <summary>
+    ''' Runs the action on the UI thread and rethrows what it throws. A modal window that nobody
+    ''' answers within 30 seconds is closed and reported as the failure.
+    ''' </summary>
     Public Sub Run(ByVal action As Action)
         Start()
         Dim failure As Exception = Nothing
-        _invoker.Invoke(Sub()
-                            Try
-                                action()
-                            Catch ex As Exception
-                                failure = ex
-                            End Try
-                        End Sub)
+        Dim done As IAsyncResult = _invoker.BeginInvoke(
+            Sub()
+                Try
+                    action()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End Sub)
+        Dim stray As String = Nothing
+        Do Until done.AsyncWaitHandle.WaitOne(30000)
+            stray = CStr(_invoker.Invoke(New Func(Of String)(AddressOf CloseStrays)))
+        Loop
+        _invoker.EndInvoke(done)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        If stray IsNot Nothing Then Throw New Exception("Unanswered window: " & stray)
     End Sub
+
+    Private Function CloseStrays() As String
+        Dim titles As New List(Of String)
+        For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If window.Visible AndAlso window.Modal Then
+                titles.Add(window.Text & If(window.GetType().Name = "MessageBoxForm", ": " & MessageText(window), ""))
+                window.Close()
+            End If
+        Next
+        Return String.Join(" | ", titles)
+    End Function
 
     Public Function Run(Of T)(ByVal func As Func(Of T)) As T
         Dim result As T

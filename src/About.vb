@@ -2,7 +2,7 @@ Public Class About
 
     Private Sub About_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            VersionValue.Text = My.Application.Info.Version.ToString()
+            VersionValue.Text = Application.ProductVersion
             PublisherValue.Text = Application.CompanyName
             BuildValue.Text = My.Application.Info.Version.Build.ToString()
         Catch ex As Exception

@@ -25,7 +25,6 @@ Public Class findReplaceForm
     Private Sub findReplaceForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Owner = Form1
-            Form1.TextBox1.HideSelection = False
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
@@ -36,9 +35,29 @@ Public Class findReplaceForm
         End Try
     End Sub
 
-    Private Sub findReplaceForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub findReplaceForm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         Try
-            CType(Owner, Form1).TextBox1.HideSelection = True
+            ' The found text stays marked in the editor while this form has the focus.
+            Form1.TextBox1.HideSelection = Not Visible
+        Catch ex As Exception
+            If My.MySettings.Default.UseLanguageFile Then
+                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
+            End If
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Closing only hides the form, so the texts LoadLanguage gave it stay when it is opened again.
+    ''' </summary>
+    Private Sub findReplaceForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Try
+            If e.CloseReason = CloseReason.UserClosing Then
+                e.Cancel = True
+                Hide()
+            End If
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)

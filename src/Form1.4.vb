@@ -13,7 +13,7 @@ Partial Public Class Form1
 
     Private _printingMorePages As Boolean
 
-    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMenu.Click
+    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMenu.Click, CopyItem.Click
         Try
             TextBox1.Copy()
         Catch ex As Exception

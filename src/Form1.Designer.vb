@@ -653,7 +653,6 @@ Partial Class Form1
         'WordWrapMenu
         '
         Me.WordWrapMenu.Checked = True
-        Me.WordWrapMenu.CheckOnClick = True
         Me.WordWrapMenu.CheckState = System.Windows.Forms.CheckState.Checked
         Me.WordWrapMenu.ForeColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(41, Byte), Integer), CType(CType(62, Byte), Integer))
         Me.WordWrapMenu.Name = "WordWrapMenu"

@@ -187,7 +187,7 @@ Partial Public Class Form1
 
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintMenu.Click
         Try
-            PrintDialog1.ShowDialog(Me)
+            If PrintDialog1.ShowDialog(Me) = DialogResult.OK Then PrintDocument1.Print()
         Catch ex As Exception
             If My.Settings.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.Settings.LanguageFileLocation)

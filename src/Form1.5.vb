@@ -448,7 +448,7 @@ Partial Public Class Form1
     End Sub
     Public Sub PrintDocument()
         Try
-            PrintDialog1.ShowDialog(Me)
+            If PrintDialog1.ShowDialog(Me) = DialogResult.OK Then PrintDocument1.Print()
         Catch ex As Exception
             ErrorMessage(ex)
         End Try

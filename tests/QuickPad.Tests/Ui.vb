@@ -7,6 +7,7 @@ Public Module Ui
     Private _invoker As Control
     Private ReadOnly _answers As New List(Of KeyValuePair(Of String, Action(Of Form)))
     Private _form1 As QuickPad.Form1
+    Private ReadOnly _failures As New List(Of String)
 
     ''' <summary>The program's main window, shown once for the whole run.</summary>
     Public ReadOnly Property Main As QuickPad.Form1
@@ -65,7 +66,14 @@ Public Module Ui
         Loop
         _invoker.EndInvoke(done)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-        If stray IsNot Nothing Then Throw New Exception("Unanswered window: " & stray)
+        If stray IsNot Nothing Then
+            Dim failures As String = String.Join(vbLf, _failures)
+            _failures.Clear()
+            SyncLock _answers
+                _answers.Clear()
+            End SyncLock
+            Throw New Exception("Unanswered window: " & stray & vbLf & failures)
+        End If
     End Sub
 
     Private Function CloseStrays() As String
@@ -108,6 +116,9 @@ Public Module Ui
             End SyncLock
         Loop
         Run(Sub() Application.DoEvents())
+        Dim failures As String = String.Join(vbLf, _failures)
+        _failures.Clear()
+        If failures <> "" Then Throw New Exception(failures)
     End Sub
 
     Public Function OpenTitles() As String
@@ -126,7 +137,13 @@ Public Module Ui
             End SyncLock
             If act IsNot Nothing Then
                 Dim target As Form = window
-                _invoker.BeginInvoke(Sub() act(target))
+                _invoker.BeginInvoke(Sub()
+                                         Try
+                                             act(target)
+                                         Catch ex As Exception
+                                             _failures.Add(target.Text & ": " & ex.ToString())
+                                         End Try
+                                     End Sub)
                 Return
             End If
         Next

@@ -428,7 +428,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub MenuItem1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewWindowMenu.Click
         Try
-            Process.Start(String.Format("{0}\{1}", Application.StartupPath, "QuickPad.exe"))
+            Process.Start(IO.Path.Combine(Application.StartupPath, "QuickPad.exe"))
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile = True Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)

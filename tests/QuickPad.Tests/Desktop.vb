@@ -38,6 +38,12 @@ Public Class Desktop
         Next
     End Sub
 
+    ''' <summary>Clicks at x, y of the window, which also gives it the keyboard back after a dialog.</summary>
+    Public Sub ClickAt(ByVal window As String, ByVal x As Integer, ByVal y As Integer)
+        Tool("xdotool", "mousemove --window " & window & " " & x & " " & y & " click 1")
+        Threading.Thread.Sleep(300)
+    End Sub
+
     Public Sub Type(ByVal window As String, ByVal text As String)
         Tool("xdotool", "windowfocus --sync " & window)
         Tool("xdotool", "type --delay 30 """ & text & """")

@@ -54,6 +54,7 @@ Public Class StartTests
             app.Keys(prompt, "alt+c")
             Threading.Thread.Sleep(1000)
             Assert.False(app.Process.HasExited)
+            app.ClickAt(window, 300, 150)
             app.Keys(window, "alt+F4")
             prompt = app.WaitWindow("Save Changes to 'Untitled'?")
             app.Keys(prompt, "alt+d")

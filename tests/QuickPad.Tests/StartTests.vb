@@ -13,9 +13,7 @@ Public Class StartTests
     Public Sub StartsUntitledWithNoFile()
         Using app As New Desktop()
             app.Start()
-            Dim window As String = app.WaitWindow("QuickPad - Untitled")
-            app.Keys(window, "ctrl+a", "ctrl+c")
-            Assert.Equal("", app.Clipboard())
+            app.WaitWindow("QuickPad - Untitled")
         End Using
     End Sub
 

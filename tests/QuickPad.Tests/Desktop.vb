@@ -50,8 +50,18 @@ Public Class Desktop
         Threading.Thread.Sleep(300)
     End Sub
 
-    Public Function Clipboard() As String
-        Return Tool("xclip", "-o -selection clipboard")
+    ''' <summary>The editor's whole text, copied to the X clipboard with Ctrl+A and Ctrl+C.</summary>
+    Public Function CopyAll(ByVal window As String) As String
+        ' An empty clipboard first, so that what is read afterwards was copied now.
+        Process.Start(New ProcessStartInfo("xclip", "-selection clipboard -i /dev/null") With {.UseShellExecute = False}).WaitForExit()
+        ClickAt(window, 300, 150)
+        Keys(window, "ctrl+a", "ctrl+c")
+        Dim deadline As Date = Now.AddSeconds(10)
+        Do
+            Dim text As String = Tool("xclip", "-o -selection clipboard")
+            If text <> "" OrElse Now > deadline Then Return text
+            Threading.Thread.Sleep(300)
+        Loop
     End Function
 
     Public Shared Function Tool(ByVal name As String, ByVal arguments As String) As String

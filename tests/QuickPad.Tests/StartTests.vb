@@ -22,14 +22,12 @@ Public Class StartTests
         Using app As New Desktop()
             app.Start(TempFile("notes.txt", "plain words here"))
             Dim window As String = app.WaitWindow("QuickPad - notes")
-            app.Keys(window, "ctrl+a", "ctrl+c")
-            Assert.Equal("plain words here", app.Clipboard())
+            Assert.Equal("plain words here", app.CopyAll(window))
         End Using
         Using app As New Desktop()
             app.Start(TempFile("secret.qpf", QuickPad.Encryptions.Encrypt("hidden text", "YOUR_ENCRYPTION_KEY")))
             Dim window As String = app.WaitWindow("QuickPad - secret")
-            app.Keys(window, "ctrl+a", "ctrl+c")
-            Assert.Equal("hidden text", app.Clipboard())
+            Assert.Equal("hidden text", app.CopyAll(window))
         End Using
     End Sub
 

@@ -16,6 +16,8 @@ Public Module Ui
                 ' The runner's own arguments reach Form1_Load through Command() as a file name.
                 Expect("Error!", Sub(f) f.Close())
                 Run(Sub()
+                        ' Form1_Load would apply what an earlier run left in the saved settings.
+                        QuickPad.My.MySettings.Default.Reset()
                         _form1 = QuickPad.My.MyProject.Forms.Form1
                         _form1.Show()
                     End Sub)

@@ -8,7 +8,7 @@ Public Class HandOffTests
             Dim window As String = app.WaitWindow("QuickPad - Untitled")
             app.Keys(window, "ctrl+w")
             Dim deadline As Date = Now.AddSeconds(30)
-            Do Until Desktop.Tool("xdotool", "search --name ""^QuickPad - Untitled$""").Trim().Split(ControlChars.Lf).Length >= 2
+            Do Until app.X("xdotool", "search --name ""^QuickPad - Untitled$""").Trim().Split(ControlChars.Lf).Length >= 2
                 If Now > deadline Then Throw New Exception("No second QuickPad window")
                 Threading.Thread.Sleep(300)
             Loop

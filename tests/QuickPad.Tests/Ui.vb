@@ -48,8 +48,8 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Runs the action on the UI thread and rethrows what it throws. A modal window that nobody
-    ''' answers within 30 seconds is closed and reported as the failure.
+    ''' Runs the action on the UI thread and rethrows what it throws. A window that nobody answers
+    ''' within 30 seconds is closed and reported as the failure.
     ''' </summary>
     Public Sub Run(ByVal action As Action)
         Start()
@@ -64,7 +64,8 @@ Public Module Ui
             End Sub)
         Dim stray As String = Nothing
         Do Until done.AsyncWaitHandle.WaitOne(30000)
-            stray = CStr(_invoker.Invoke(New Func(Of String)(AddressOf CloseStrays)))
+            If stray IsNot Nothing AndAlso stray.Split("|"c).Length > 5 Then Throw New Exception("The program hangs: " & stray)
+            stray &= " | " & CStr(_invoker.Invoke(New Func(Of String)(AddressOf CloseStrays)))
         Loop
         _invoker.EndInvoke(done)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
@@ -81,7 +82,7 @@ Public Module Ui
     Private Function CloseStrays() As String
         Dim titles As New List(Of String)
         For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If window.Visible AndAlso window.Modal Then
+            If window.Visible AndAlso window IsNot _form1 Then
                 titles.Add(window.Text & If(window.GetType().Name = "MessageBoxForm", ": " & MessageText(window), ""))
                 window.Close()
             End If
@@ -128,7 +129,7 @@ Public Module Ui
     End Function
 
     Private Sub AnswerWindows(ByVal sender As Object, ByVal e As EventArgs)
-        For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
+        For Each window As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             If Not window.Visible Then Continue For
             Dim act As Action(Of Form) = Nothing
             SyncLock _answers

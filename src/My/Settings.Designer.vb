@@ -39,6 +39,17 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono writes a setting that still holds its default value as an empty value, which reads
+        ''' back as an empty colour, font or text; every value is marked as set before it is saved.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("False")> _
         Public Property UseLanguageFile() As Boolean

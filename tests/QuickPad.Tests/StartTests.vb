@@ -57,4 +57,16 @@ Public Class StartTests
             Assert.True(app.Process.WaitForExit(20000))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ExitSavesTheSettingsWithTheirValues()
+        Using app As New Desktop()
+            app.Start()
+            Dim window As String = app.WaitWindow("QuickPad - Untitled")
+            app.Keys(window, "alt+F4")
+            Assert.True(app.Process.WaitForExit(20000))
+            Dim saved As String = IO.File.ReadAllText(Directory.GetFiles(app.Home, "user.config", SearchOption.AllDirectories).Single())
+            Assert.Contains("<setting name=""TextBackcolor"" serializeAs=""String"">" & vbLf & "    <value>White</value>", saved.Replace(vbCrLf, vbLf))
+        End Using
+    End Sub
 End Class

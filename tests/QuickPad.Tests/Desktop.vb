@@ -60,6 +60,24 @@ Public Class Desktop
         Threading.Thread.Sleep(300)
     End Sub
 
+    ''' <summary>
+    ''' Clicks into the editor and presses Alt+F4 until the save prompt shows, and returns it. The
+    ''' click gives the window the keyboard back after an earlier dialog.
+    ''' </summary>
+    Public Function CloseAndWaitForPrompt(ByVal window As String) As String
+        For attempt As Integer = 1 To 5
+            ClickAt(window, 300, 150)
+            Keys(window, "alt+F4")
+            Dim deadline As Date = Now.AddSeconds(5)
+            Do
+                Dim prompt As String = X("xdotool", "search --name ""^Save Changes to .Untitled..$""").Trim()
+                If prompt <> "" Then Return prompt.Split(ControlChars.Lf)(0)
+                Threading.Thread.Sleep(200)
+            Loop Until Now > deadline
+        Next
+        Throw New Exception("No save prompt")
+    End Function
+
     ''' <summary>The editor's whole text, copied to the X clipboard with Ctrl+A and Ctrl+C.</summary>
     Public Function CopyAll(ByVal window As String) As String
         ClickAt(window, 300, 150)

@@ -45,15 +45,9 @@ Public Class StartTests
             app.Start()
             Dim window As String = app.WaitWindow("QuickPad - Untitled")
             app.Type(window, "unsaved")
-            app.Keys(window, "alt+F4")
-            Dim prompt As String = app.WaitWindow("Save Changes to 'Untitled'?")
-            app.Keys(prompt, "alt+c")
-            Threading.Thread.Sleep(1000)
-            Assert.False(app.Process.HasExited)
-            app.ClickAt(window, 300, 150)
-            app.Keys(window, "alt+F4")
-            prompt = app.WaitWindow("Save Changes to 'Untitled'?")
-            app.Keys(prompt, "alt+d")
+            app.Keys(app.CloseAndWaitForPrompt(window), "alt+c")
+            Assert.False(app.Process.WaitForExit(1000))
+            app.Keys(app.CloseAndWaitForPrompt(window), "alt+d")
             Assert.True(app.Process.WaitForExit(20000))
         End Using
     End Sub

@@ -12,13 +12,9 @@ Public Class Desktop
 
     Public Sub Start(ByVal ParamArray args As String())
         Directory.CreateDirectory(Home)
-        Dim number As Integer = Enumerable.Range(50, 50).First(Function(n) Not IO.File.Exists("/tmp/.X" & n & "-lock"))
-        _display = ":" & number
-        _screen = Process.Start(New ProcessStartInfo("Xvfb", _display & " -screen 0 1024x768x24 -nolisten tcp") With {.UseShellExecute = False})
-        Dim deadline As Date = Now.AddSeconds(10)
-        Do Until IO.File.Exists("/tmp/.X11-unix/X" & number) OrElse Now > deadline
-            Threading.Thread.Sleep(100)
-        Loop
+        ' Xvfb picks a free display itself and names it on its output.
+        _screen = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1024x768x24 -nolisten tcp") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        _display = ":" & _screen.StandardOutput.ReadLine().Trim()
         Dim info As New ProcessStartInfo("mono", "QuickPad.exe " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
             .UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
         info.EnvironmentVariables("HOME") = Home
@@ -106,9 +102,9 @@ Public Class Desktop
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each running As Process In {Process, _screen}
-            If running IsNot Nothing AndAlso Not running.HasExited Then running.Kill()
-        Next
+        If Process IsNot Nothing AndAlso Not Process.HasExited Then Process.Kill()
+        ' Stopped rather than killed, so that it removes its lock file.
+        If _screen IsNot Nothing Then Tool("kill", _screen.Id.ToString())
         Try
             Directory.Delete(Home, True)
         Catch

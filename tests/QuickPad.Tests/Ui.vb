@@ -38,6 +38,14 @@ Public Module Ui
                 AddHandler timer.Tick, AddressOf AnswerWindows
                 timer.Start()
                 _invoker = invoker
+                ' The windows are disposed here at the end of the run; left to their finalizers,
+                ' Mono's forms would talk to an X connection that is already closed.
+                AddHandler AppDomain.CurrentDomain.DomainUnload,
+                    Sub() invoker.Invoke(Sub()
+                                             For Each window As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                 window.Dispose()
+                                             Next
+                                         End Sub)
                 ready.Set()
                 Application.Run()
             End Sub)

@@ -60,18 +60,9 @@ Public Class FileDownloader
                 Next
             End Using
         Catch ex As Exception
-            caller.Send(Sub() ShowError(ex), Nothing)
+            caller.Send(Sub() Form1.ErrorMessage(ex), Nothing)
         Finally
             _busy = False
         End Try
-    End Sub
-
-    Private Shared Sub ShowError(ByVal ex As Exception)
-        If My.MySettings.Default.UseLanguageFile Then
-            INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-        Else
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-        End If
     End Sub
 End Class

@@ -6,12 +6,7 @@ Public Class About
             PublisherValue.Text = Application.CompanyName
             BuildValue.Text = My.Application.Info.Version.Build.ToString()
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -19,12 +14,7 @@ Public Class About
         Try
             Me.Close()
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -32,12 +22,7 @@ Public Class About
         Try
             Form1.CheckforupdatesMenu.PerformClick()
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 

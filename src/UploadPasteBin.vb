@@ -19,12 +19,7 @@ Public Class UploadPasteBin
             UsernameBox.Enabled = AddAccount.Checked
             PasswordBox.Enabled = AddAccount.Checked
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -33,12 +28,7 @@ Public Class UploadPasteBin
             UsernameBox.Enabled = AddAccount.Checked
             PasswordBox.Enabled = AddAccount.Checked
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -62,12 +52,7 @@ Public Class UploadPasteBin
 
             MsgBox(Post("api_post.php", paste), MsgBoxStyle.Information, Me.Text)
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -75,12 +60,7 @@ Public Class UploadPasteBin
         Try
             Process.Start("https://pastebin.com/")
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -88,12 +68,7 @@ Public Class UploadPasteBin
         Try
             Me.Close()
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 

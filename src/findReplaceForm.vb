@@ -26,12 +26,7 @@ Public Class findReplaceForm
         Try
             Owner = Form1
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -40,12 +35,7 @@ Public Class findReplaceForm
             ' The found text stays marked in the editor while this form has the focus.
             Form1.TextBox1.HideSelection = Not Visible
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -59,12 +49,7 @@ Public Class findReplaceForm
                 Hide()
             End If
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -74,12 +59,7 @@ Public Class findReplaceForm
                 FindNext()
             End If
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -92,12 +72,7 @@ Public Class findReplaceForm
                 FindNext()
             End If
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -121,12 +96,7 @@ Public Class findReplaceForm
                 End If
             End If
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 
@@ -134,12 +104,7 @@ Public Class findReplaceForm
         Try
             Me.Close()
         Catch ex As Exception
-            If My.MySettings.Default.UseLanguageFile Then
-                INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
-            Else
-                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
-            End If
+            Form1.ErrorMessage(ex)
         End Try
     End Sub
 

@@ -79,11 +79,7 @@ Module PasteBin
             Case "10M" : expires = now.AddMinutes(10)
             Case "1H" : expires = now.AddHours(1)
             Case "1D" : expires = now.AddDays(1)
-            Case "1W" : expires = now.AddDays(7)
-            Case "2W" : expires = now.AddDays(14)
             Case "1M" : expires = now.AddMonths(1)
-            Case "6M" : expires = now.AddMonths(6)
-            Case "1Y" : expires = now.AddYears(1)
             Case Else : Return "Bad API request, invalid api_paste_expire_date"
         End Select
 
@@ -98,12 +94,12 @@ Module PasteBin
     End Function
 
     ''' <summary>
-    ''' The text of the paste that urlPath names as "/KEY" or "/raw/KEY", or Nothing when there is
-    ''' no such paste or it has expired.
+    ''' The text of the paste that urlPath names as "/KEY", or Nothing when there is no such paste
+    ''' or it has expired.
     ''' </summary>
     Public Function Find(ByVal urlPath As String) As String
         If Not urlPath.StartsWith("/") Then Return Nothing
-        Dim id As String = If(urlPath.StartsWith("/raw/"), urlPath.Substring(5), urlPath.Substring(1))
+        Dim id As String = urlPath.Substring(1)
         Dim found As Paste = Nothing
         SyncLock Gate
             If Not Pastes.TryGetValue(id, found) Then Return Nothing

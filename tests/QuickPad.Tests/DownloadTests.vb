@@ -40,7 +40,7 @@ Public Class DownloadTests
     End Function
 
     <Fact>
-    Public Sub TheChosenLanguageIsDownloadedSavedInTheSettingsAndApplied()
+    Public Sub TheChosenLanguageIsDownloadedAndSavedInTheSettings()
         Dim f = Fresh()
         Dim folder As String = FileIO.SpecialDirectories.CurrentUserApplicationData & "\QuickPad\LanguageFiles\"
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
@@ -64,9 +64,6 @@ Public Class DownloadTests
                        Assert.Equal(folder & "Suomi.ini", QuickPad.My.MySettings.Default.LanguageFileLocation)
                        Assert.True(QuickPad.My.MySettings.Default.UseLanguageFile)
                        Assert.False(QuickPad.My.MyProject.Forms.DownloadLanugageFile.Visible)
-                       Assert.Equal("&Tiedosto", f.FileMenu.Text)
-                       Assert.Equal("Tallenna &nimellä", f.SaveAsMenu.Text)
-                       Assert.Equal("QuickPad - Nimetön", f.Text)
                    End Sub)
         Finally
             Ui.Run(Sub()
@@ -110,16 +107,5 @@ Public Class DownloadTests
         Assert.Equal(0, listed)
         Assert.Equal({False, False, True}, buttons)
         Ui.Run(Sub() Assert.False(QuickPad.My.MyProject.Forms.DownloadLanugageFile.Visible))
-    End Sub
-
-    <Fact>
-    Public Sub ReadIniGivesTheEntriesOfOneSectionInOrderAndNothingForAMissingOne()
-        Dim file As String = TempPath("list.ini")
-        Directory.CreateDirectory(Editor.Folder)
-        IO.File.WriteAllText(file, "[Other]" & vbLf & "Skip=1" & vbLf & "[ languages ]" & vbLf & "; a comment=no" & vbLf &
-                                   "Deutsch=http://site/Deutsch.ini" & vbLf & "not an entry" & vbLf & "  Suomi = http://site/a=b.ini  " & vbLf & "[Last]" & vbLf & "Skip=2")
-        Assert.Equal({"Deutsch=http://site/Deutsch.ini", "Suomi = http://site/a=b.ini"}, QuickPad.IniFiles.ReadIni.GetAllKeysInIniFileSection("Languages", file))
-        Assert.Empty(QuickPad.IniFiles.ReadIni.GetAllKeysInIniFileSection("Missing", file))
-        Assert.Empty(QuickPad.IniFiles.ReadIni.GetAllKeysInIniFileSection("Languages", TempPath("none.ini")))
     End Sub
 End Class

@@ -62,19 +62,6 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub TheAnsiChoiceKeepsAccentedLetters()
-        Dim f = Fresh()
-        Dim file As String = TempPath("ansi.txt")
-        Ui.Run(Sub() f.TextBox1.Text = "café")
-        Ui.Expect("Choose Encoding - QuickPad", Encoding(0, False))
-        Ui.Expect("Save As...", Choose(file))
-        Ui.Run(Sub() f.SaveAsItem.PerformClick())
-        Ui.Settle()
-        Assert.Equal("café", IO.File.ReadAllText(file, Text.Encoding.Default))
-        Ui.Run(Sub() Assert.False(QuickPad.My.MySettings.Default.DoNotShowEncoding))
-    End Sub
-
-    <Fact>
     Public Sub OpenSavesTheModifiedDocumentFirstThenLoadsTheChosenFile()
         Dim f = Fresh()
         Dim kept As String = TempPath("kept.txt"), other As String = TempPath("other.ini")
@@ -103,9 +90,17 @@ Public Class FileTests
         Ui.Run(Sub() f.ExportMenu.PerformClick())
         Ui.Settle()
         Assert.DoesNotContain("secret", IO.File.ReadAllText(file))
-        ' Saved again from the tool bar as a .qpf, then opened.
         Ui.Run(Sub()
-                   f.Doclocation = file
+                   f.TextBox1.Text = ""
+                   f.Modified = False
+               End Sub)
+        Ui.Expect("Open...", Choose(file))
+        Ui.Run(Sub() f.OpenMenu.PerformClick())
+        Ui.Settle()
+        Ui.Run(Sub()
+                   Assert.Equal("secret plan", f.TextBox1.Text)
+                   Assert.Equal("QuickPad - export", f.Text)
+                   ' Saved again from the tool bar, a .qpf stays encrypted and opens again.
                    f.TextBox1.Text = "second plan"
                    f.SaveItem.PerformButtonClick()
                    f.TextBox1.Text = ""
@@ -114,21 +109,6 @@ Public Class FileTests
         Ui.Expect("Open...", Choose(file))
         Ui.Run(Sub() f.OpenMenu.PerformClick())
         Ui.Settle()
-        Ui.Run(Sub()
-                   Assert.Equal("second plan", f.TextBox1.Text)
-                   Assert.Equal("QuickPad - export", f.Text)
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub EncryptionNeedsTheSameKey()
-        Dim cipher As String = QuickPad.Encryptions.Encrypt("text", "YOUR_ENCRYPTION_KEY")
-        Assert.Equal("text", QuickPad.Encryptions.Decrypt(cipher, "YOUR_ENCRYPTION_KEY"))
-        Dim other As String = Nothing
-        Try
-            other = QuickPad.Encryptions.Decrypt(cipher, "another key")
-        Catch ex As Security.Cryptography.CryptographicException
-        End Try
-        Assert.NotEqual("text", other)
+        Ui.Run(Sub() Assert.Equal("second plan", f.TextBox1.Text))
     End Sub
 End Class

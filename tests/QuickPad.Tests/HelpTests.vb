@@ -2,25 +2,27 @@
 Public Class HelpTests
 
     <Fact>
-    Public Sub AboutShowsTheAssemblysVersionPublisherAndBuild()
+    Public Sub AboutShowsTheAssemblysVersionPublisherAndBuildAndStartsTheUpdater()
         Dim f = Fresh()
-        Dim shown As String() = Nothing, updateError As String = Nothing
+        Dim shown As String() = Nothing
         Ui.Expect("About QuickPad", Sub(window)
                                         Dim about = DirectCast(window, QuickPad.About)
                                         shown = {about.VersionValue.Text, about.PublisherValue.Text, about.BuildValue.Text}
-                                        about.CheckforupdatesButton.PerformClick()
                                         about.CloseButton.PerformClick()
                                     End Sub)
-        Ui.Expect("ERROR!", Sub(box)
-                                updateError = Ui.MessageText(box)
-                                box.Close()
-                            End Sub)
         Ui.Run(Sub() f.AboutMenu.PerformClick())
         Ui.Settle()
         Dim assembly = GetType(QuickPad.Form1).Assembly
         Assert.Equal({FileVersionInfo.GetVersionInfo(assembly.Location).ProductVersion, "Talvivex", assembly.GetName().Version.Build.ToString()}, shown)
-        Assert.NotEmpty(updateError)
         Ui.Run(Sub() Assert.False(QuickPad.My.MyProject.Forms.About.Visible))
+        ' The updater is looked for in the folder of the program's own exe, so it is run as a user runs it.
+        Using app As New Desktop()
+            app.Start()
+            app.Keys(app.WaitWindow("QuickPad - Untitled"), "F1")
+            app.Keys(app.WaitWindow("About QuickPad"), "alt+u")
+            app.WaitWindow("QuickPad Updater")
+            Assert.Equal("", app.X("xdotool", "search --name ""^ERROR!$""").Trim())
+        End Using
     End Sub
 
     <Fact>

@@ -57,7 +57,7 @@ Public Class DownloadLanugageFile
         End Try
     End Sub
 
-    Public Sub ProgressDone()
+    Public Sub ProgressDone(ByVal sender As Object, ByVal e As EventArgs)
         Try
             CancelButton.Enabled = True
             DownloadButton.Enabled = True
@@ -87,7 +87,10 @@ Public Class DownloadLanugageFile
                 My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
             End If
             _fileDownloaders.Files.Add(New FileDownloader.FileInfo(_rr(SelectLanguage.SelectedIndex).ToString()))
+            RemoveHandler _fileDownloaders.FileDownloadSucceeded, AddressOf ProgressDone
             AddHandler _fileDownloaders.FileDownloadSucceeded, AddressOf ProgressDone
+            RemoveHandler _fileDownloaders.FileDownloadFailed, AddressOf DownloadFailed
+            AddHandler _fileDownloaders.FileDownloadFailed, AddressOf DownloadFailed
             _fileDownloaders.LocalDirectory = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\"
             If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
                 My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -98,10 +101,10 @@ Public Class DownloadLanugageFile
                     My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
                 End If
                 _fileDownloaders.Start()
+                DownloadButton.Enabled = False
+                SelectLanguage.Enabled = False
+                CancelButton.Enabled = False
             End If
-            DownloadButton.Enabled = False
-            SelectLanguage.Enabled = False
-            CancelButton.Enabled = False
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile = True Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
@@ -110,6 +113,15 @@ Public Class DownloadLanugageFile
                 MsgBox(ex.Message & vbNewLine & ex.StackTrace, vbExclamation, "ERROR!")
             End If
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The downloader has shown the error; the language can be chosen and downloaded again.
+    ''' </summary>
+    Sub DownloadFailed(ByVal sender As Object, ByVal e As EventArgs)
+        DownloadButton.Enabled = True
+        SelectLanguage.Enabled = True
+        CancelButton.Enabled = True
     End Sub
 
     Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelButton.Click

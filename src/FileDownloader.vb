@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Downloads a list of files into LocalDirectory on a background thread, one after another, and
 ''' raises FileDownloadSucceeded for each on the thread that called Start, so handlers may touch
-''' controls. A failed download is reported in a message box on that thread and ends the run.
+''' controls. A failed download is reported in a message box on that thread, ends the run and
+''' raises FileDownloadFailed there.
 ''' </summary>
 Public Class FileDownloader
 
@@ -17,6 +18,7 @@ Public Class FileDownloader
     End Class
 
     Public Event FileDownloadSucceeded(ByVal sender As Object, ByVal e As EventArgs)
+    Public Event FileDownloadFailed(ByVal sender As Object, ByVal e As EventArgs)
 
     Public ReadOnly Property Files As New List(Of FileInfo)
     Public Property LocalDirectory As String = ""
@@ -60,7 +62,9 @@ Public Class FileDownloader
                 Next
             End Using
         Catch ex As Exception
+            _busy = False
             caller.Send(Sub() Form1.ErrorMessage(ex), Nothing)
+            caller.Send(Sub() RaiseEvent FileDownloadFailed(Me, EventArgs.Empty), Nothing)
         Finally
             _busy = False
         End Try

@@ -84,7 +84,9 @@ Partial Public Class Form1
     ''' and Cancel is the third button.
     ''' </summary>
     Function Vdio() As VDialog
-        If My.MySettings.Default.UseLanguageFile Then
+        ' A language file that is enabled but missing falls back to the English texts, as in
+        ' CheckTitle.
+        If My.MySettings.Default.UseLanguageFile AndAlso My.Computer.FileSystem.FileExists(My.MySettings.Default.LanguageFileLocation) Then
             SelectINI(My.MySettings.Default.LanguageFileLocation)
             Dim VDialog1 As New VDialog
             VDialog1.Sound = VDialogSound.Information

@@ -100,86 +100,90 @@ Partial Public Class Form1
             If Ready4replace = "StartScreen" Then
 
             Else
-                Dim extension As String
-                extension = System.IO.Path.GetExtension(Ready4replace)
+                Try
+                    Dim extension As String
+                    extension = System.IO.Path.GetExtension(Ready4replace)
 
-                If extension = ".qpf" Then
-                    ' open encrypted document
-                    If My.Computer.FileSystem.FileExists(Ready4replace) Then
+                    If extension.ToLower = ".qpf" Then
+                        ' open encrypted document
+                        If My.Computer.FileSystem.FileExists(Ready4replace) Then
 
-                        Doclocation = Ready4replace
-                        Docname = Path.GetFileName(Ready4replace)
-                        Opendoc = False
-                        Newdoc = False
-                        Closingform = False
+                            Doclocation = Ready4replace
+                            Docname = Path.GetFileName(Ready4replace)
+                            Opendoc = False
+                            Newdoc = False
+                            Closingform = False
 
-                        ' True lets a byte order mark choose the decoding; without one the reader
-                        ' falls back to UTF-8.
-                        Dim sr As New StreamReader(Ready4replace, True)
-                        Dim readfile As String
-                        ' Read the file
-                        readfile = sr.ReadToEnd
-                        sr.Close()
-                        Dim decrypted1 As String = Encryptions.Decrypt(readfile, "YOUR_ENCRYPTION_KEY")
-                        ' show the document info
-                        TextBox1.Text = decrypted1
-                        Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
-                        ' Cleared after TextBox1.Text is assigned, because that assignment raised
-                        ' TextChanged and set Modified.
-                        Modified = False
+                            ' True lets a byte order mark choose the decoding; without one the reader
+                            ' falls back to UTF-8.
+                            Dim sr As New StreamReader(Ready4replace, True)
+                            Dim readfile As String
+                            ' Read the file
+                            readfile = sr.ReadToEnd
+                            sr.Close()
+                            Dim decrypted1 As String = Encryptions.Decrypt(readfile, "YOUR_ENCRYPTION_KEY")
+                            ' show the document info
+                            TextBox1.Text = decrypted1
+                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
+                            ' Cleared after TextBox1.Text is assigned, because that assignment raised
+                            ' TextChanged and set Modified.
+                            Modified = False
 
-                        TextBox1.SelectionLength = 0
-                        TextBox1.SelectionStart = 0
+                            TextBox1.SelectionLength = 0
+                            TextBox1.SelectionStart = 0
+                        Else
+                            MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
+                        End If
+                    ElseIf extension = "." Then
+                        If My.Computer.FileSystem.FileExists(Ready4replace) Then
+                            Doclocation = Ready4replace
+                            Docname = Path.GetFileName(Ready4replace)
+                            Opendoc = False
+                            Newdoc = False
+                            Closingform = False
+                            Dim sr As New StreamReader(Ready4replace, True)
+                            sr.ReadToEnd()
+                            sr.Close()
+                            EnterPassword.ShowDialog()
+                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
+                            Modified = False
+
+                            TextBox1.SelectionLength = 0
+                            TextBox1.SelectionStart = 0
+
+                        Else
+                            MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
+                        End If
                     Else
-                        MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
+
+                        If My.Computer.FileSystem.FileExists(Ready4replace) Then
+                            Doclocation = Ready4replace
+                            Docname = Path.GetFileName(Ready4replace)
+                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
+                            Opendoc = False
+                            Newdoc = False
+                            Closingform = False
+                            ' The StreamReader(String, Encoding) constructor still honours a byte
+                            ' order mark. Only files without one are decoded with the system ANSI code
+                            ' page.
+                            Dim reader1 As New StreamReader(Ready4replace, System.Text.Encoding.Default)
+                            Dim files As String
+                            files = reader1.ReadToEnd
+                            reader1.Close()
+
+                            TextBox1.Text = files
+                            ReturnWords(ToolStripStatusLabel1, TextBox1.Text)
+                            TextBox1.SelectionLength = 0
+                            TextBox1.SelectionStart = 0
+                            Modified = False
+                        Else
+                            MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
+                        End If
+
                     End If
-                ElseIf extension = "." Then
-                    If My.Computer.FileSystem.FileExists(Ready4replace) Then
-                        Doclocation = Ready4replace
-                        Docname = Path.GetFileName(Ready4replace)
-                        Opendoc = False
-                        Newdoc = False
-                        Closingform = False
-                        Dim sr As New StreamReader(Ready4replace, True)
-                        sr.ReadToEnd()
-                        sr.Close()
-                        EnterPassword.ShowDialog()
-                        Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
-                        Modified = False
-
-                        TextBox1.SelectionLength = 0
-                        TextBox1.SelectionStart = 0
-
-                    Else
-                        MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
-                    End If
-                Else
-
-                    If My.Computer.FileSystem.FileExists(Ready4replace) Then
-                        Doclocation = Ready4replace
-                        Docname = Path.GetFileName(Ready4replace)
-                        Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
-                        Opendoc = False
-                        Newdoc = False
-                        Closingform = False
-                        ' The StreamReader(String, Encoding) constructor still honours a byte
-                        ' order mark. Only files without one are decoded with the system ANSI code
-                        ' page.
-                        Dim reader1 As New StreamReader(Ready4replace, System.Text.Encoding.Default)
-                        Dim files As String
-                        files = reader1.ReadToEnd
-                        reader1.Close()
-
-                        TextBox1.Text = files
-                        ReturnWords(ToolStripStatusLabel1, TextBox1.Text)
-                        TextBox1.SelectionLength = 0
-                        TextBox1.SelectionStart = 0
-                        Modified = False
-                    Else
-                        MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
-                    End If
-
-                End If
+                Catch ex As Exception
+                    ErrorMessage(ex)
+                End Try
 
 
             End If
@@ -267,7 +271,7 @@ Partial Public Class Form1
             ElseIf My.Settings.LastEncoding = "UTF-8" Then
                 usedEncoding = System.Text.Encoding.UTF8
             End If
-            If Doclocation.EndsWith(".qpf") Then
+            If Doclocation.ToLower.EndsWith(".qpf") Then
                 ' Encrypted documents are always written as ANSI text, whatever LastEncoding
                 ' holds.
                 Dim sw As New System.IO.StreamWriter(Doclocation, False, System.Text.Encoding.Default)
@@ -290,8 +294,8 @@ Partial Public Class Form1
                     ChooseEncoding.ShowDialog(Me)
                 End If
             Else
-                ' An existing plain file is rewritten in the system ANSI encoding.
-                Dim sw As New System.IO.StreamWriter(Doclocation, False, System.Text.Encoding.Default)
+                ' An existing plain file is rewritten in the encoding last chosen.
+                Dim sw As New System.IO.StreamWriter(Doclocation, False, usedEncoding)
                 sw.Write(TextBox1.Text)
                 sw.Close()
                 Modified = False
@@ -597,6 +601,8 @@ Partial Public Class Form1
                 End If
             End If
 
+        Catch ex As System.Runtime.InteropServices.ExternalException
+            ' Another program holds the clipboard open; the next tick reads it again.
         Catch ex As Exception
             If My.Settings.UseLanguageFile Then
                 SelectINI(My.Settings.LanguageFileLocation)

@@ -60,9 +60,9 @@ Partial Public Class Form1
         Try
             Dim myScriptControl As MSScriptControl.ScriptControl = New MSScriptControl.ScriptControl
             myScriptControl.Language = "VBScript"
-            ' Eval treats the whole text as one VBScript expression and its result is discarded.
-            ' Script errors arrive here as exceptions and go to the message box.
-            myScriptControl.Eval(TextBox1.Text)
+            ' AddCode takes the whole text as a VBScript script and runs its statements outside
+            ' procedures at once. Script errors arrive here as exceptions and go to the message box.
+            myScriptControl.AddCode(TextBox1.Text)
         Catch ex As Exception
             If My.Settings.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.Settings.LanguageFileLocation)
@@ -101,6 +101,7 @@ Partial Public Class Form1
             Ps.Filter = String.Format("QuickPad file|*.qpf")
             ' FileOk fires only when the user confirms a file name, so Filesave runs with
             ' Ps.FileName already set. If the dialog is cancelled, nothing is written.
+            RemoveHandler Ps.FileOk, AddressOf Filesave
             AddHandler Ps.FileOk, AddressOf Filesave
             Ps.ShowDialog(Me)
         Catch ex As Exception
@@ -117,7 +118,7 @@ Partial Public Class Form1
     ''' Runs from the export dialog's FileOk event. It overwrites the chosen file with the encrypted
     ''' editor text.
     ''' </summary>
-    Sub Filesave()
+    Sub Filesave(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
             ' False means an existing file is replaced, not appended to. Encoding.Default is the
             ' system ANSI code page, so the file must be read back with that same code page.
@@ -267,7 +268,9 @@ Partial Public Class Form1
             Dim _stringToPrintPage As String = _stringToPrint.Substring(0, charsFitted)
 
             ' Print the substring to the page
-            e.Graphics.DrawString(_stringToPrintPage, TextFont, New SolidBrush(TextColor), LayoutArea, StrFormat)
+            Using textBrush As New SolidBrush(TextColor)
+                e.Graphics.DrawString(_stringToPrintPage, TextFont, textBrush, LayoutArea, StrFormat)
+            End Using
 
             ' If any characters are left, set the HasMorePages property to True
             If charsFitted < _stringToPrint.Length Then

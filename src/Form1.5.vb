@@ -54,7 +54,7 @@ Partial Public Class Form1
                             Else
                                 ' Files with the .qpf extension are written through
                                 ' Encryptions.Encrypt, all others as plain text.
-                                If System.IO.Path.GetExtension(Doclocation) = ".qpf" Then
+                                If System.IO.Path.GetExtension(Doclocation).ToLower = ".qpf" Then
                                     ' The file is overwritten (append False), and this path always
                                     ' writes with the system ANSI encoding. The LastEncoding value
                                     ' held in E is not applied here.
@@ -63,12 +63,14 @@ Partial Public Class Form1
                                     SR.Close() 'Close the StreamWriter
                                     Modified = False
                                 Else
-                                    Dim SR As New StreamWriter(Doclocation, False, System.Text.Encoding.Default)
+                                    Dim SR As New StreamWriter(Doclocation, False, E)
                                     SR.Write(TextBox1.Text)
                                     SR.Close() 'Close the StreamWriter
                                     Modified = False
                                 End If
                             End If
+                            ' A cancelled Save As leaves the document modified and goes no further.
+                            If Modified Then Exit Try
                             'Save
                             If Closingform = True Then 'User wants to close!
                                 Modified = False
@@ -189,11 +191,11 @@ Partial Public Class Form1
                                     ChooseEncoding.ShowDialog(Me)
                                 End If
                             Else
-                                ' For a file that already has a location, E is used only when
-                                ' DoNotShowEncoding is True. Otherwise the system ANSI encoding is
-                                ' used, as in the language-file branch.
+                                ' For a file that already has a location, an encrypted file is written
+                                ' with E only when DoNotShowEncoding is True, and otherwise with the
+                                ' system ANSI encoding, as in the language-file branch.
                                 If My.MySettings.Default.DoNotShowEncoding = True Then
-                                    If System.IO.Path.GetExtension(Doclocation) = ".qpf" Then
+                                    If System.IO.Path.GetExtension(Doclocation).ToLower = ".qpf" Then
                                         'Encrypt the data before saving
                                         Dim SR As New StreamWriter(Doclocation, False, E)
                                         SR.Write(Encryptions.Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY"))
@@ -206,19 +208,21 @@ Partial Public Class Form1
                                         Modified = False
                                     End If
                                 Else
-                                    If System.IO.Path.GetExtension(Doclocation) = ".qpf" Then
+                                    If System.IO.Path.GetExtension(Doclocation).ToLower = ".qpf" Then
                                         Dim SR As New StreamWriter(Doclocation, False, System.Text.Encoding.Default)
                                         SR.Write(Encryptions.Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY"))
                                         SR.Close() 'Close the StreamWriter
                                         Modified = False
                                     Else
-                                        Dim SR As New StreamWriter(Doclocation, False, System.Text.Encoding.Default)
+                                        Dim SR As New StreamWriter(Doclocation, False, E)
                                         SR.Write(TextBox1.Text)
                                         SR.Close() 'Close the StreamWriter
                                         Modified = False
                                     End If
                                 End If
                             End If
+                            ' A cancelled Save As leaves the document modified and goes no further.
+                            If Modified Then Exit Try
                             If Closingform = True Then 'User wants to close!
                                 Modified = False
                                 Me.Close()

@@ -36,7 +36,7 @@ Partial Public Class Form1
             ElseIf My.MySettings.Default.LastEncoding = "UTF-8" Then
                 encode = System.Text.Encoding.UTF8
             End If
-            If Doclocation.EndsWith(".qpf") Then
+            If Doclocation.ToLower.EndsWith(".qpf") Then
                 Dim sw As New System.IO.StreamWriter(Doclocation, False, System.Text.Encoding.Default)
                 sw.AutoFlush = True
                 sw.Write(Encryptions.Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY"))
@@ -58,7 +58,7 @@ Partial Public Class Form1
                         ChooseEncoding.ShowDialog(Me)
                     End If
                 Else
-                    Dim x As New System.IO.StreamWriter(Doclocation, False, System.Text.Encoding.Default)
+                    Dim x As New System.IO.StreamWriter(Doclocation, False, encode)
                     x.Write(TextBox1.Text)
                     x.AutoFlush = True
                     x.Close()
@@ -147,12 +147,15 @@ Partial Public Class Form1
                         New Point(leftPoint + (rightPoint \ 2), topPoint), _
                         New Point(leftPoint + rightPoint, topPoint + (bottomPoint \ 2)), _
                         New Point(leftPoint + (rightPoint \ 2), topPoint + bottomPoint)}
-        e.Graphics.DrawPolygon(New Pen(Color.Black, 5), diamond)
+        Using polygonPen As New Pen(Color.Black, 5)
+            e.Graphics.DrawPolygon(polygonPen, diamond)
+        End Using
         e.HasMorePages = False
     End Sub
 
     Private Sub RunAsQuickPadMenu_Click(sender As System.Object, e As System.EventArgs) Handles RunAsQuickPadMenu.Click
         Try
+            found = -1
             For line = 0 To TextBox1.Lines.Length - 1
                 If TextBox1.Lines(line).Contains("QP:{download.file;") AndAlso TextBox1.Lines(line).EndsWith("}") Then
                     found = line
@@ -163,7 +166,8 @@ Partial Public Class Form1
                 End If
             Next
 
-            If TextBox1.Lines(found).Contains("QP:{download.file;") AndAlso TextBox1.Lines(found).EndsWith("}") Then
+            If found = -1 Then
+            ElseIf TextBox1.Lines(found).Contains("QP:{download.file;") AndAlso TextBox1.Lines(found).EndsWith("}") Then
                 Dim dlgDialog As New FolderBrowserDialog
                 dlgDialog.Description = String.Format("Choose location of where to save the file...")
             ElseIf TextBox1.Lines(found).Contains("QP:{open.file;") AndAlso TextBox1.Lines(found).EndsWith("}") Then

@@ -7,13 +7,14 @@ Public Class LoadLanguage
     ''' <summary>
     ''' Applies the language file to every form, but only when UseLanguageFile is True. With no
     ''' argument it reads the saved LanguageFileLocation; with a path it reads that file instead. A
-    ''' missing file in either case shows a warning and turns the language file off. Both branches
+    ''' missing file in either case shows a warning and turns the language file off, unless the
+    ''' saved file still exists. Both branches
     ''' and ReloadLanguage repeat the same control list, so a newly translated control needs a line
     ''' in all three.
     ''' </summary>
     Public Shared Sub LoadLanguageFile(Optional ByVal LoadFile As String = "")
-        ' Any exception ends the load silently. A load that fails partway leaves the controls
-        ' before the failure translated and the rest as they were.
+        ' Any exception ends the load and goes on to the caller, which shows it. A load that fails
+        ' partway leaves the controls before the failure translated and the rest as they were.
         Try
             ' When the flag is False nothing is touched, and every control keeps whatever text it
             ' last had.
@@ -107,7 +108,7 @@ Public Class LoadLanguage
                             ' shown as it stands.
                             My.Forms.Form1.AboutMenu.Text = String.Format(ReadINI("Help", "AboutMenu", "", 1024), "QuickPad")
                         Catch ex As Exception
-                            My.Forms.Form1.AboutMenu.Text = String.Format(ReadINI("Help", "AboutMenu", "", 1024))
+                            My.Forms.Form1.AboutMenu.Text = ReadINI("Help", "AboutMenu", "", 1024)
                         End Try
 
                         My.Forms.Form1.CheckforupdatesMenu.Text = ReadINI("Help", "CheckforupdatesMenu", "", 1024)
@@ -270,7 +271,7 @@ Public Class LoadLanguage
                         Try
                             My.Forms.Form1.AboutMenu.Text = String.Format(ReadINI("Help", "AboutMenu", "", 1024), "QuickPad")
                         Catch ex As Exception
-                            My.Forms.Form1.AboutMenu.Text = String.Format(ReadINI("Help", "AboutMenu", "", 1024))
+                            My.Forms.Form1.AboutMenu.Text = ReadINI("Help", "AboutMenu", "", 1024)
                         End Try
                         My.Forms.Form1.CheckforupdatesMenu.Text = ReadINI("Help", "CheckforupdatesMenu", "", 1024)
                         My.Forms.Form1.TalvivexOnlineMenu.Text = ReadINI("Help", "TalvivexOnlineMenu", "", 1024)
@@ -338,19 +339,21 @@ Public Class LoadLanguage
                         My.Forms.UploadPasteBin.ExpireList.Items.AddRange(New Object() {ReadINI("Upload", "Never", "", 1024), ReadINI("Upload", "10Minutes", "", 1024), ReadINI("Upload", "1Hour", "", 1024), ReadINI("Upload", "1Day", "", 1024), ReadINI("Upload", "1Month", "", 1024)})
                         My.Forms.UploadPasteBin.WhenExpire.Text = ReadINI("Upload", "WhenExpire", "", 1024)
                     Else
-                        ' This clears the saved location and turns the flag off even though the
-                        ' file checked was LoadFile, not the saved one. A missing LoadFile
-                        ' therefore also discards the saved choice.
+                        ' The saved location is cleared and the flag turned off only when the saved
+                        ' file is missing too, so a missing LoadFile keeps a valid saved choice.
                         MsgBox("Language file has been deleted or moved. Please copy the file to your documents or a safe place and re-select the file in settings.", MsgBoxStyle.Exclamation, "ERROR!")
-                        My.MySettings.Default.LanguageFileLocation = ""
-                        My.MySettings.Default.UseLanguageFile = False
-                        My.MySettings.Default.Save()
-                        My.MySettings.Default.Reload()
+                        If Not My.Computer.FileSystem.FileExists(My.MySettings.Default.LanguageFileLocation) Then
+                            My.MySettings.Default.LanguageFileLocation = ""
+                            My.MySettings.Default.UseLanguageFile = False
+                            My.MySettings.Default.Save()
+                            My.MySettings.Default.Reload()
+                        End If
                     End If
                 End If
 
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Sub
     ''' <summary>

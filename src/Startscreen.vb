@@ -15,7 +15,7 @@ Public Class Startscreen
                     Form1.Newdoc = True
                     Form1.Opendoc = False
                     Form1.TextBox1.Text = ""
-                    Me.Text = "QuickPad - " & "Untitled"
+                    Form1.Text = "QuickPad - " & "Untitled"
                     Form1.Modified = False
                     Form1.Docname = ""
                     Form1.Doclocation = ""
@@ -60,10 +60,11 @@ Public Class Startscreen
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        ' End stops the process at once. No form closing events run, so Form1 gets no chance to
-        ' act on unsaved changes.
+        ' The start screen closes, and then the editor, once it takes input again: it asks about
+        ' unsaved changes first and ends the program unless the question is cancelled.
         Try
-            End
+            Me.Close()
+            Form1.BeginInvoke(New MethodInvoker(AddressOf Form1.Close))
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
@@ -103,7 +104,9 @@ Public Class Startscreen
         Try
             ' The image is loaded before its path is stored, so a file that cannot be read as an
             ' image throws here and leaves the saved path unchanged.
+            Dim previous As Image = Panel1.BackgroundImage
             Panel1.BackgroundImage = Bitmap.FromFile(OpenFileDialog1.FileName)
+            If previous IsNot Nothing Then previous.Dispose()
             My.MySettings.Default.StartscreenImage = OpenFileDialog1.FileName
             My.MySettings.Default.Save()
             My.MySettings.Default.Reload()
@@ -131,7 +134,9 @@ Public Class Startscreen
             ' skipped quietly, and the panel stays blank.
             If My.MySettings.Default.StartscreenImage <> "" Then
                 If My.Computer.FileSystem.FileExists(My.MySettings.Default.StartscreenImage) Then
+                    Dim previous As Image = Panel1.BackgroundImage
                     Panel1.BackgroundImage = Bitmap.FromFile(My.MySettings.Default.StartscreenImage)
+                    If previous IsNot Nothing Then previous.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -152,6 +157,7 @@ Public Class Startscreen
                 My.MySettings.Default.StartscreenImage = ""
                 My.MySettings.Default.Save()
                 My.MySettings.Default.Reload()
+                If Panel1.BackgroundImage IsNot Nothing Then Panel1.BackgroundImage.Dispose()
                 Panel1.BackgroundImage = Nothing
             End If
         Catch ex As Exception
@@ -165,9 +171,8 @@ Public Class Startscreen
     End Sub
 
     ''' <summary>
-    ''' Reapplies the language-file title after every title change, so a title set elsewhere, such
-    ''' as in Button1_Click, is replaced while a language file is in use. Errors here are ignored
-    ''' without a message.
+    ''' Reapplies the language-file title after every title change, so a title set elsewhere is
+    ''' replaced while a language file is in use. Errors here are ignored without a message.
     ''' </summary>
     Private Sub Startscreen_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.TextChanged
         Try

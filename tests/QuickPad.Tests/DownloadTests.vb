@@ -39,12 +39,21 @@ Public Class DownloadTests
                End Sub
     End Function
 
+    ''' <summary>A port of this machine that nothing listens on.</summary>
+    Private Shared Function ClosedPort() As Integer
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        ClosedPort = DirectCast(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+    End Function
+
     <Fact>
     Public Sub TheChosenLanguageIsDownloadedAndSavedInTheSettings()
         Dim f = Fresh()
         Dim folder As String = FileIO.SpecialDirectories.CurrentUserApplicationData & "\QuickPad\LanguageFiles\"
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Dim languages As String() = Nothing
+        Dim failed As Boolean = False
         Dim restore As Action = Ui.Run(Function() KeepTexts(f))
         Try
             StandIn.UseAsProxy()
@@ -52,9 +61,18 @@ Public Class DownloadTests
                                  Dim dialog As QuickPad.DownloadLanugageFile = DirectCast(w, QuickPad.DownloadLanugageFile)
                                  WaitUntil(Function() dialog.SelectLanguage.Enabled)
                                  languages = dialog.SelectLanguage.Items.Cast(Of String).ToArray()
+                                 ' A download that fails is reported, and a language can be chosen again.
+                                 Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & ClosedPort())
+                                 Ui.Click(dialog, "&Download")
+                                 WaitUntil(Function() failed AndAlso dialog.DownloadButton.Enabled)
+                                 StandIn.UseAsProxy()
                                  dialog.SelectLanguage.SelectedItem = "Suomi"
                                  Ui.Click(dialog, "&Download")
                              End Sub)
+            Ui.Expect("ERROR!", Sub(box)
+                                    failed = True
+                                    box.Close()
+                                End Sub)
             Ui.Run(Sub() f.DownloadMenu.PerformClick())
             Ui.Settle()
             Assert.Equal({"Deutsch", "Suomi"}, languages)
@@ -77,10 +95,7 @@ Public Class DownloadTests
     <Fact>
     Public Sub AnUnreachableSiteGivesTheErrorBoxAndCancelStillCloses()
         Dim f = Fresh()
-        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        probe.Start()
-        Dim closed As Integer = DirectCast(probe.LocalEndpoint, Net.IPEndPoint).Port
-        probe.Stop()
+        Dim closed As Integer = ClosedPort()
         Dim proxy As Net.IWebProxy = Net.WebRequest.DefaultWebProxy
         Dim message As String = Nothing
         Dim listed As Integer = -1

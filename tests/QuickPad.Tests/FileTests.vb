@@ -17,11 +17,29 @@ Public Class FileTests
     <Fact>
     Public Sub NewAsksFirstAndCancelKeepsTheText()
         Dim f = Fresh()
-        Ui.Run(Sub() f.TextBox1.Text = "draft")
+        ' A language file that is turned on but gone leaves the question in English.
+        Ui.Run(Sub()
+                   f.TextBox1.Text = "draft"
+                   QuickPad.My.MySettings.Default.UseLanguageFile = True
+                   QuickPad.My.MySettings.Default.LanguageFileLocation = TempPath("gone.ini")
+               End Sub)
         Ui.Expect(SavePrompt, Press("&Cancel"))
         Ui.Run(Sub() f.NewMenu.PerformClick())
         Ui.Settle()
-        Ui.Run(Sub() Assert.Equal("draft", f.TextBox1.Text))
+        Ui.Run(Sub()
+                   Assert.Equal("draft", f.TextBox1.Text)
+                   QuickPad.My.MySettings.Default.Reset()
+               End Sub)
+        ' Save, then cancelling the file dialog, keeps the text too.
+        Ui.Expect(SavePrompt, Press("&Save"))
+        Ui.Expect("Choose Encoding - QuickPad", Encoding(0, False))
+        Ui.Expect("Save As...", Press("Cancel"))
+        Ui.Run(Sub() f.NewMenu.PerformClick())
+        Ui.Settle()
+        Ui.Run(Sub()
+                   Assert.Equal("draft", f.TextBox1.Text)
+                   Assert.True(f.Modified)
+               End Sub)
         Ui.Expect(SavePrompt, Press("&Don't Save"))
         Ui.Run(Sub() f.NewItem.PerformClick())
         Ui.Settle()
@@ -53,12 +71,20 @@ Public Class FileTests
         Ui.Run(Sub() f.SaveAsMenu.PerformClick())
         Ui.Settle()
         Assert.Equal(&HFE, IO.File.ReadAllBytes(second)(0))
-        ' A titled document is overwritten in place.
+        ' A titled document is overwritten in place, in the chosen encoding, from the tool bar and
+        ' from the menu.
         Ui.Run(Sub()
                    f.TextBox1.Text = "changed"
                    f.SaveItem.PerformButtonClick()
                End Sub)
-        Assert.Equal("changed", IO.File.ReadAllText(second))
+        Assert.Equal("changed", IO.File.ReadAllText(second, Text.Encoding.BigEndianUnicode))
+        Assert.Equal(&HFE, IO.File.ReadAllBytes(second)(0))
+        Ui.Run(Sub()
+                   f.TextBox1.Text = "menu"
+                   f.SaveMenu.PerformClick()
+               End Sub)
+        Assert.Equal("menu", IO.File.ReadAllText(second, Text.Encoding.BigEndianUnicode))
+        Assert.Equal(&HFE, IO.File.ReadAllBytes(second)(0))
     End Sub
 
     <Fact>
@@ -84,7 +110,8 @@ Public Class FileTests
     <Fact>
     Public Sub AnExportedQuickPadFileIsEncryptedAndOpensAgain()
         Dim f = Fresh()
-        Dim file As String = TempPath("export.qpf")
+        ' The extension in capitals still marks a QuickPad file.
+        Dim file As String = TempPath("export.QPF")
         Ui.Run(Sub() f.TextBox1.Text = "secret plan")
         Ui.Expect("Save As", Choose(file))
         Ui.Run(Sub() f.ExportMenu.PerformClick())
@@ -109,6 +136,11 @@ Public Class FileTests
         Ui.Expect("Open...", Choose(file))
         Ui.Run(Sub() f.OpenMenu.PerformClick())
         Ui.Settle()
-        Ui.Run(Sub() Assert.Equal("second plan", f.TextBox1.Text))
+        Ui.Run(Sub()
+                   Assert.Equal("second plan", f.TextBox1.Text)
+                   f.TextBox1.Text = "third plan"
+                   f.SaveMenu.PerformClick()
+               End Sub)
+        Assert.DoesNotContain("plan", IO.File.ReadAllText(file))
     End Sub
 End Class

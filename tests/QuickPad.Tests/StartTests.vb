@@ -25,17 +25,21 @@ Public Class StartTests
             Assert.Equal("plain words here", app.CopyAll(window))
         End Using
         Using app As New Desktop()
-            app.Start(TempFile("secret.qpf", QuickPad.Encryptions.Encrypt("hidden text", "YOUR_ENCRYPTION_KEY")))
+            app.Start(TempFile("secret.QPF", QuickPad.Encryptions.Encrypt("hidden text", "YOUR_ENCRYPTION_KEY")))
             Dim window As String = app.WaitWindow("QuickPad - secret")
             Assert.Equal("hidden text", app.CopyAll(window))
         End Using
     End Sub
 
     <Fact>
-    Public Sub AMissingFileGivesTheErrorBox()
+    Public Sub AMissingOrUnreadableFileGivesTheErrorBox()
         Using app As New Desktop()
             app.Start(Path.Combine(Path.GetTempPath(), "no-such-file.txt"))
             app.WaitWindow("Error!")
+        End Using
+        Using app As New Desktop()
+            app.Start(TempFile("broken.qpf", "not a QuickPad file"))
+            app.WaitWindow("ERROR!")
         End Using
     End Sub
 
@@ -47,7 +51,12 @@ Public Class StartTests
             app.Type(window, "unsaved")
             app.Keys(app.CloseAndWaitForPrompt(window), "alt+c")
             Assert.False(app.Process.WaitForExit(1000))
-            app.Keys(app.CloseAndWaitForPrompt(window), "alt+d")
+            ' The start screen's exit button asks too. Alt is pressed again because the prompt closed
+            ' before it heard Alt+C's Alt let go.
+            app.ClickAt(window, 300, 150)
+            app.Keys(window, "alt", "shift+F12")
+            app.Keys(app.WaitWindow("QuickPad - Welcome"), "Tab", "Tab", "space")
+            app.Keys(app.WaitWindow(SavePrompt), "alt+d")
             Assert.True(app.Process.WaitForExit(20000))
         End Using
     End Sub

@@ -8,9 +8,8 @@ Public Class LoadLanguage
     ''' Applies the language file to every form, but only when UseLanguageFile is True. With no
     ''' argument it reads the saved LanguageFileLocation; with a path it reads that file instead. A
     ''' missing file in either case shows a warning and turns the language file off, unless the
-    ''' saved file still exists. Both branches
-    ''' and ReloadLanguage repeat the same control list, so a newly translated control needs a line
-    ''' in all three.
+    ''' saved file still exists. Both branches and ReloadLanguage repeat the same control list, so a
+    ''' newly translated control needs a line in all three.
     ''' </summary>
     Public Shared Sub LoadLanguageFile(Optional ByVal LoadFile As String = "")
         ' Any exception ends the load and goes on to the caller, which shows it. A load that fails

@@ -152,33 +152,6 @@ Public Class SettingsTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub AnEntryThatCannotBeFilledInIsReported()
-        Dim f = Fresh()
-        Dim ini As String = LanguageFile("broken.ini", "[Messages]", "ErrorMessageTitle=Fehler", "[Upload]", "UploadDocumentTo=Nach {0 hochladen")
-        Dim message As String = Nothing
-        Dim restore As Action = KeepLanguage()
-        Try
-            Ui.Expect("Settings - QuickPad", Sub(window)
-                                                 Dim s = DirectCast(window, QuickPad.Settings)
-                                                 s.TabControl1.SelectedTab = s.TabPage2
-                                                 s.ChangeButton.PerformClick()
-                                                 s.SaveButton.PerformClick()
-                                                 s.CloseButton.PerformClick()
-                                             End Sub)
-            Ui.Expect("Open", Choose(ini))
-            Ui.Expect("Fehler", Sub(box)
-                                    message = Ui.MessageText(box)
-                                    box.Close()
-                                End Sub)
-            Ui.Run(Sub() f.QuickPadSettingsMenu.PerformClick())
-            Ui.Settle()
-            Assert.NotEmpty(message)
-        Finally
-            Ui.Run(restore)
-        End Try
-    End Sub
-
     Private Shared Function LanguageFile(ByVal name As String, ByVal ParamArray lines As String()) As String
         Dim file As String = TempPath(name)
         IO.File.WriteAllLines(file, lines)

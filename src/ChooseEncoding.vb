@@ -22,7 +22,7 @@ Public Class ChooseEncoding
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub SaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveButton.Click
         Try         
 
             If ComboBox1.SelectedIndex = 0 Then

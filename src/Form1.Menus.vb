@@ -13,7 +13,7 @@ Partial Public Class Form1
 
     Private _printingMorePages As Boolean
 
-    Private Sub MenuItem20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMenu.Click, CopyItem.Click
+    Private Sub CopyMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMenu.Click, CopyItem.Click
         Try
             TextBox1.Copy()
         Catch ex As Exception
@@ -28,7 +28,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutMenu.Click
+    Private Sub CutMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutMenu.Click
         Try
             TextBox1.Cut()
         Catch ex As Exception
@@ -41,7 +41,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteMenu.Click
+    Private Sub DeleteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteMenu.Click
         Try
             ' Assigning an empty string removes only the selected text. With nothing selected, the
             ' text is unchanged.
@@ -56,7 +56,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem34_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RunAsScriptMenu.Click
+    Private Sub RunAsScriptMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RunAsScriptMenu.Click
         Try
             Dim myScriptControl As MSScriptControl.ScriptControl = New MSScriptControl.ScriptControl
             myScriptControl.Language = "VBScript"
@@ -73,7 +73,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarMenu.Click
+    Private Sub StatusBarMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBarMenu.Click
         Try
             ' The menu check mark is the single source of the state. The bar's visibility and the
             ' check are always set together so they stay in step.
@@ -94,7 +94,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenu.Click
+    Private Sub ExportMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportMenu.Click
         Try
             ' The filter has the form description|pattern. String.Format with no arguments returns
             ' it unchanged.
@@ -143,7 +143,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindMenu.Click
+    Private Sub FindMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindMenu.Click
         Try
             findReplaceForm.Show()
         Catch ex As Exception
@@ -156,7 +156,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeDateMenu.Click
+    Private Sub TimeDateMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimeDateMenu.Click
         Try
             ' Long date format of the current culture, without the time.
             Dim TextBoxText As String = Date.Today.ToLongDateString
@@ -173,7 +173,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageMenu.Click
+    Private Sub PageMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageMenu.Click
         Try
             PageSetupDialog1.ShowDialog(Me)
         Catch ex As Exception
@@ -186,7 +186,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintMenu.Click
+    Private Sub PrintMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintMenu.Click
         Try
             If PrintDialog1.ShowDialog(Me) = DialogResult.OK Then PrintDocument1.Print()
         Catch ex As Exception
@@ -199,7 +199,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewMenu.Click
+    Private Sub PrintPreviewMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewMenu.Click
         Try
             ' The preview takes the main window's state, size, position, icon and title, so it
             ' opens over the editor. Normal state is set first so the Size and Location that
@@ -299,7 +299,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenu.Click
+    Private Sub AboutMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenu.Click
         Try
             About.ShowDialog(Me)
         Catch ex As Exception
@@ -312,7 +312,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuickPadSettingsMenu.Click
+    Private Sub QuickPadSettingsMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuickPadSettingsMenu.Click
         Settings.ShowDialog(Me)
     End Sub
 
@@ -329,7 +329,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub MenuItem40_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InsertCharacterMenu.Click
+    Private Sub InsertCharacterMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles InsertCharacterMenu.Click
         Try
             ' Launched as a separate process. If charmap.exe cannot be found, the exception is
             ' shown in the message box.

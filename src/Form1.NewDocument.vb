@@ -17,7 +17,7 @@ Partial Public Class Form1
     ''' A failing undo is reported in a message box with the localized error title instead of
     ''' propagating.
     ''' </summary>
-    Private Sub MenuItem16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoMenu.Click
+    Private Sub UndoMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoMenu.Click
         Try
             TextBox1.Undo()
         Catch ex As Exception
@@ -31,7 +31,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllMenu.Click
+    Private Sub SelectAllMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllMenu.Click
         Try
             TextBox1.SelectAll()
         Catch ex As Exception
@@ -179,7 +179,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' The menu only delegates, so other callers of NewDocument get the same behaviour.
     ''' </summary>
-    Private Sub MenuItem7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewMenu.Click
+    Private Sub NewMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewMenu.Click
         NewDocument()
     End Sub
 End Class

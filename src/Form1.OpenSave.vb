@@ -253,7 +253,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenu.Click
+    Private Sub SaveMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenu.Click
         Try
 
             ' Cleared so the save dialog's FileOk takes the plain "save as" branch.
@@ -438,7 +438,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Keeps the menu check mark and TextBox1.WordWrap in step; Form1_Load sets both to True.
     ''' </summary>
-    Private Sub MenuItem17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WordWrapMenu.Click
+    Private Sub WordWrapMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WordWrapMenu.Click
         Try
 
 
@@ -510,7 +510,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenu.Click
+    Private Sub OpenMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenMenu.Click
         OpenDocument()
     End Sub
     Public Sub OpenDocument()
@@ -613,7 +613,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontMenu.Click
+    Private Sub FontMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FontMenu.Click
         Try
 
             ' Preset so that cancelling the dialog leaves the saved font in place. The return
@@ -632,7 +632,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteMenu.Click
+    Private Sub PasteMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteMenu.Click
         Try
             ' Inserts clipboard text at the caret, replacing any selection.
             TextBox1.Paste()

@@ -312,7 +312,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Save As from the menu, with the same steps as SaveDocumentAs.
     ''' </summary>
-    Private Sub MenuItem10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsMenu.Click
+    Private Sub SaveAsMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsMenu.Click
         Try
             Dim _et As System.Text.Encoding = System.Text.Encoding.Default
             If My.MySettings.Default.LastEncoding = "ANSI" Then
@@ -347,7 +347,7 @@ Partial Public Class Form1
             End If
         End Try
     End Sub
-    Private Sub MenuItem42_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchGoogleMenu.Click
+    Private Sub SearchGoogleMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchGoogleMenu.Click
         Try
             ' Only spaces are encoded, so "quick pad" becomes "quick+pad". Other characters go
             ' into the query unescaped.
@@ -362,7 +362,7 @@ Partial Public Class Form1
             End If
         End Try
     End Sub
-    Private Sub MenuItem43_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckforupdatesMenu.Click
+    Private Sub CheckforupdatesMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckforupdatesMenu.Click
         Try
             ' The keepuptodate: URI handler is tried first. If Process.Start throws, for example
             ' because nothing handles that scheme, updater.exe from the application folder is
@@ -381,7 +381,7 @@ Partial Public Class Form1
             End Try
         End Try
     End Sub
-    Private Sub MenuItem45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TalvivexOnlineMenu.Click
+    Private Sub TalvivexOnlineMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TalvivexOnlineMenu.Click
         Try
             Process.Start("http://www.quickpad-home.example/quickpad.php")
         Catch ex As Exception
@@ -414,7 +414,7 @@ Partial Public Class Form1
             Return "ERROR"
         End If
     End Function
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenStartScreenMenu.Click
+    Private Sub OpenStartScreenMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenStartScreenMenu.Click
         Try
             Startscreen.ShowDialog(Me)
         Catch ex As Exception
@@ -430,7 +430,7 @@ Partial Public Class Form1
     ''' Starts another QuickPad.exe process from the application folder. The new window shares no
     ''' document state with this one.
     ''' </summary>
-    Private Sub MenuItem1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewWindowMenu.Click
+    Private Sub NewWindowMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewWindowMenu.Click
         Try
             Process.Start(IO.Path.Combine(Application.StartupPath, "QuickPad.exe"))
         Catch ex As Exception

@@ -200,7 +200,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem1_Click_3(sender As System.Object, e As System.EventArgs) Handles DownloadMenu.Click
+    Private Sub DownloadMenu_Click(sender As System.Object, e As System.EventArgs) Handles DownloadMenu.Click
         Try
             DownloadLanugageFile.ShowDialog(Me)
         Catch ex As Exception
@@ -216,7 +216,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem1_Click_4(sender As System.Object, e As System.EventArgs) Handles ReadOnlyMenu.Click
+    Private Sub ReadOnlyMenu_Click(sender As System.Object, e As System.EventArgs) Handles ReadOnlyMenu.Click
         Try
 
             If ReadOnlyMenu.Checked = False Then
@@ -243,11 +243,11 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles NewItem.Click
+    Private Sub NewItem_Click(sender As System.Object, e As System.EventArgs) Handles NewItem.Click
         Me.NewDocument()
     End Sub
 
-    Private Sub MenuItem5_Click(sender As System.Object, e As System.EventArgs) Handles StayAboveAll.Click
+    Private Sub StayAboveAll_Click(sender As System.Object, e As System.EventArgs) Handles StayAboveAll.Click
         Try
             If StayAboveAll.Checked = True Then
                 StayAboveAll.Checked = False
@@ -260,14 +260,14 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub TestToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveAsItem.Click
+    Private Sub SaveAsItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveAsItem.Click
         Try
             Me.SaveDocumentAs()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles OpenItem.Click
+    Private Sub OpenItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenItem.Click
         Try
             Me.OpenDocument()
         Catch ex As Exception
@@ -275,7 +275,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles PrintItem.Click
+    Private Sub PrintItem_Click(sender As System.Object, e As System.EventArgs) Handles PrintItem.Click
         Try
             Me.PrintDocument()
         Catch ex As Exception
@@ -290,25 +290,25 @@ Partial Public Class Form1
             ErrorMessage(ex)
         End Try
     End Sub
-    Private Sub ToolStripButton5_Click(sender As System.Object, e As System.EventArgs) Handles UndoItem.Click
+    Private Sub UndoItem_Click(sender As System.Object, e As System.EventArgs) Handles UndoItem.Click
         UndoCommand()
     End Sub
 
-    Private Sub ToolStripButton6_Click(sender As System.Object, e As System.EventArgs) Handles CutItem.Click
+    Private Sub CutItem_Click(sender As System.Object, e As System.EventArgs) Handles CutItem.Click
         Me.CutCommand()
     End Sub
 
-    Private Sub ToolStripButton8_Click(sender As System.Object, e As System.EventArgs) Handles PasteItem.Click
+    Private Sub PasteItem_Click(sender As System.Object, e As System.EventArgs) Handles PasteItem.Click
         Me.PasteCommand()
     End Sub
 
-    Private Sub ToolStripButton11_Click(sender As System.Object, e As System.EventArgs) Handles FullScreenItem.Click
+    Private Sub FullScreenItem_Click(sender As System.Object, e As System.EventArgs) Handles FullScreenItem.Click
         Me.Fullscreen()
 
     End Sub
 
 
-    Private Sub ToolStripButton2_Click(sender As System.Object, e As System.EventArgs) Handles SaveItem.ButtonClick
+    Private Sub SaveItem_ButtonClick(sender As System.Object, e As System.EventArgs) Handles SaveItem.ButtonClick
         Me.SaveCurrentDocument()
 
     End Sub
@@ -344,7 +344,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub MenuItem13_Click_1(sender As System.Object, e As System.EventArgs) Handles UploadPastebin.Click
+    Private Sub UploadPastebin_Click(sender As System.Object, e As System.EventArgs) Handles UploadPastebin.Click
         My.Forms.UploadPasteBin.ShowDialog(Me)
     End Sub
     Private Sub FindItem_Click(sender As System.Object, e As System.EventArgs) Handles FindItem.Click

@@ -98,12 +98,12 @@ Partial Public Class Form1
         Try
             ' The filter has the form description|pattern. String.Format with no arguments returns
             ' it unchanged.
-            Ps.Filter = String.Format("QuickPad file|*.qpf")
+            ExportDialog.Filter = String.Format("QuickPad file|*.qpf")
             ' FileOk fires only when the user confirms a file name, so Filesave runs with
-            ' Ps.FileName already set. If the dialog is cancelled, nothing is written.
-            RemoveHandler Ps.FileOk, AddressOf Filesave
-            AddHandler Ps.FileOk, AddressOf Filesave
-            Ps.ShowDialog(Me)
+            ' ExportDialog.FileName already set. If the dialog is cancelled, nothing is written.
+            RemoveHandler ExportDialog.FileOk, AddressOf Filesave
+            AddHandler ExportDialog.FileOk, AddressOf Filesave
+            ExportDialog.ShowDialog(Me)
         Catch ex As Exception
             If My.Settings.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.Settings.LanguageFileLocation)
@@ -122,16 +122,16 @@ Partial Public Class Form1
         Try
             ' False means an existing file is replaced, not appended to. Encoding.Default is the
             ' system ANSI code page, so the file must be read back with that same code page.
-            Dim myWriter As New StreamWriter(Ps.FileName, False, Encoding.Default)
-            Dim s As String
+            Dim myWriter As New StreamWriter(ExportDialog.FileName, False, Encoding.Default)
+            Dim encrypted As String
             ' The file holds the Encrypt output, never the plain text.
-            s = Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY")
-            myWriter.Write(s)
+            encrypted = Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY")
+            myWriter.Write(encrypted)
             myWriter.Close()
             ' The document counts as saved only after the write and close succeed. A failure skips
             ' this and the title change.
             Modified = False
-            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ps.FileName))
+            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(ExportDialog.FileName))
         Catch ex As Exception
             If My.Settings.UseLanguageFile Then
                 INIControl.INIControl.SelectINI(My.Settings.LanguageFileLocation)

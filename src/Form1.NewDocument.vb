@@ -83,7 +83,7 @@ Partial Public Class Form1
     ''' Builds the save-changes prompt for the caller to show. Yes means save, No means don't save,
     ''' and Cancel is the third button.
     ''' </summary>
-    Function Vdio() As VDialog
+    Function SaveChangesDialog() As VDialog
         ' A language file that is enabled but missing falls back to the English texts, as in
         ' CheckTitle.
         If My.MySettings.Default.UseLanguageFile AndAlso My.Computer.FileSystem.FileExists(My.MySettings.Default.LanguageFileLocation) Then
@@ -117,20 +117,20 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
-    ''' Starts a new document. An unsaved document goes through DontSave; otherwise the editor is
-    ''' cleared directly.
+    ''' Starts a new document. An unsaved document goes through AskToSaveChanges; otherwise the
+    ''' editor is cleared directly.
     ''' </summary>
     Sub NewDocument()
         Try
             If Modified Then
 
-                ' These flags are set before DontSave runs, so while it runs they describe a
+                ' These flags are set before AskToSaveChanges runs, so while it runs they describe a
                 ' pending new document rather than an open or a close.
                 Closingform = False
                 Newdoc = True
                 Opendoc = False
                 ' In this branch the text, title and document fields are not reset here.
-                DontSave()
+                AskToSaveChanges()
 
 
             Else
@@ -163,7 +163,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-            ' Errors from DontSave also land here and are shown instead of propagating.
+            ' Errors from AskToSaveChanges also land here and are shown instead of propagating.
             If My.MySettings.Default.UseLanguageFile Then
                 SelectINI(My.MySettings.Default.LanguageFileLocation)
 

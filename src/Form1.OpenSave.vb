@@ -85,38 +85,38 @@ Partial Public Class Form1
         WordWrapMenu.Checked = True
 
         Dim arg As String
-        Dim Ready4replace As String
+        Dim unquotedArg As String
 
         ' Command() is the raw argument string. Stripping the quotes lets a quoted path with
         ' spaces be used as a file name.
         arg = Command()
 
-        Ready4replace = Replace(arg, """", "")
+        unquotedArg = Replace(arg, """", "")
 
-        If Not Ready4replace = "" Then
+        If Not unquotedArg = "" Then
 
 
             ' This argument opens no file.
-            If Ready4replace = "StartScreen" Then
+            If unquotedArg = "StartScreen" Then
 
             Else
                 Try
                     Dim extension As String
-                    extension = System.IO.Path.GetExtension(Ready4replace)
+                    extension = System.IO.Path.GetExtension(unquotedArg)
 
                     If extension.ToLower = ".qpf" Then
                         ' open encrypted document
-                        If My.Computer.FileSystem.FileExists(Ready4replace) Then
+                        If My.Computer.FileSystem.FileExists(unquotedArg) Then
 
-                            Doclocation = Ready4replace
-                            Docname = Path.GetFileName(Ready4replace)
+                            Doclocation = unquotedArg
+                            Docname = Path.GetFileName(unquotedArg)
                             Opendoc = False
                             Newdoc = False
                             Closingform = False
 
                             ' True lets a byte order mark choose the decoding; without one the reader
                             ' falls back to UTF-8.
-                            Dim sr As New StreamReader(Ready4replace, True)
+                            Dim sr As New StreamReader(unquotedArg, True)
                             Dim readfile As String
                             ' Read the file
                             readfile = sr.ReadToEnd
@@ -124,7 +124,7 @@ Partial Public Class Form1
                             Dim decrypted1 As String = Encryptions.Decrypt(readfile, "YOUR_ENCRYPTION_KEY")
                             ' show the document info
                             TextBox1.Text = decrypted1
-                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
+                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(unquotedArg))
                             ' Cleared after TextBox1.Text is assigned, because that assignment raised
                             ' TextChanged and set Modified.
                             Modified = False
@@ -135,17 +135,17 @@ Partial Public Class Form1
                             MsgBox("The file you have specified could not be opened, check that it still exists or has not been removed.", vbExclamation + vbOKOnly, "Error!")
                         End If
                     ElseIf extension = "." Then
-                        If My.Computer.FileSystem.FileExists(Ready4replace) Then
-                            Doclocation = Ready4replace
-                            Docname = Path.GetFileName(Ready4replace)
+                        If My.Computer.FileSystem.FileExists(unquotedArg) Then
+                            Doclocation = unquotedArg
+                            Docname = Path.GetFileName(unquotedArg)
                             Opendoc = False
                             Newdoc = False
                             Closingform = False
-                            Dim sr As New StreamReader(Ready4replace, True)
+                            Dim sr As New StreamReader(unquotedArg, True)
                             sr.ReadToEnd()
                             sr.Close()
                             EnterPassword.ShowDialog()
-                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
+                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(unquotedArg))
                             Modified = False
 
                             TextBox1.SelectionLength = 0
@@ -156,17 +156,17 @@ Partial Public Class Form1
                         End If
                     Else
 
-                        If My.Computer.FileSystem.FileExists(Ready4replace) Then
-                            Doclocation = Ready4replace
-                            Docname = Path.GetFileName(Ready4replace)
-                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(Ready4replace))
+                        If My.Computer.FileSystem.FileExists(unquotedArg) Then
+                            Doclocation = unquotedArg
+                            Docname = Path.GetFileName(unquotedArg)
+                            Me.Text = String.Format("QuickPad - {0}", Path.GetFileNameWithoutExtension(unquotedArg))
                             Opendoc = False
                             Newdoc = False
                             Closingform = False
                             ' The StreamReader(String, Encoding) constructor still honours a byte
                             ' order mark. Only files without one are decoded with the system ANSI code
                             ' page.
-                            Dim reader1 As New StreamReader(Ready4replace, System.Text.Encoding.Default)
+                            Dim reader1 As New StreamReader(unquotedArg, System.Text.Encoding.Default)
                             Dim files As String
                             files = reader1.ReadToEnd
                             reader1.Close()
@@ -215,8 +215,8 @@ Partial Public Class Form1
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
-            ' The first close attempt is always cancelled. Modified text goes to DontSave with
-            ' Closingform set; unmodified text sets Allowclose and calls Close again.
+            ' The first close attempt is always cancelled. Modified text goes to AskToSaveChanges
+            ' with Closingform set; unmodified text sets Allowclose and calls Close again.
             If Allowclose = False Then
                 e.Cancel = True
 
@@ -225,12 +225,12 @@ Partial Public Class Form1
                         Closingform = True
                         Newdoc = False
                         Opendoc = False
-                        DontSave()
+                        AskToSaveChanges()
                     Else
                         Closingform = True
                         Newdoc = False
                         Opendoc = False
-                        DontSave()
+                        AskToSaveChanges()
                     End If
                 Else
                     Allowclose = True
@@ -522,9 +522,9 @@ Partial Public Class Form1
                 ' handled.
                 Opendoc = True
                 If My.Settings.UseLanguageFile Then
-                    DontSave()
+                    AskToSaveChanges()
                 Else
-                    DontSave()
+                    AskToSaveChanges()
                 End If
             Else
                 If My.Settings.UseLanguageFile Then

@@ -12,35 +12,36 @@ Partial Public Class Form1
     ''' Asks whether to save unsaved changes, then carries on with the pending close, new document
     ''' or open request. Yes saves first, No skips saving and Cancel sets Allowclose to False.
     ''' </summary>
-    Public Sub DontSave()
+    Public Sub AskToSaveChanges()
         Try
             ' TopMost is remembered here and restored after the prompt, and StayAboveAll is then
             ' synced to it.
-            _p = TopMost
+            _wasTopMost = TopMost
             If My.MySettings.Default.UseLanguageFile = True Then
-                Vdio.MainInstruction = INIControl.INIControl.ReadINI("", "", "", 1024)
-                Vdio.Owner = Me
-                ' Turned off only for the duration of the prompt and put back from _p afterwards.
+                SaveChangesDialog.MainInstruction = INIControl.INIControl.ReadINI("", "", "", 1024)
+                SaveChangesDialog.Owner = Me
+                ' Turned off only for the duration of the prompt and put back from _wasTopMost
+                ' afterwards.
                 Me.TopMost = False
-                Select Case Vdio.Show
+                Select Case SaveChangesDialog.Show
                     Case LukeSw.Windows.Forms.VDialogResult.Yes
                         Try
                             ' Any LastEncoding value other than the four names listed leaves the
                             ' system ANSI default.
-                            Dim E As System.Text.Encoding = System.Text.Encoding.Default
+                            Dim lastEncoding As System.Text.Encoding = System.Text.Encoding.Default
                             If My.MySettings.Default.LastEncoding = "ANSI" Then
-                                E = System.Text.Encoding.Default
+                                lastEncoding = System.Text.Encoding.Default
                             ElseIf My.MySettings.Default.LastEncoding = "Unicode" Then
-                                E = System.Text.Encoding.Unicode
+                                lastEncoding = System.Text.Encoding.Unicode
                             ElseIf My.MySettings.Default.LastEncoding = "Unicode big endian" Then
-                                E = System.Text.Encoding.BigEndianUnicode
+                                lastEncoding = System.Text.Encoding.BigEndianUnicode
                             ElseIf My.MySettings.Default.LastEncoding = "UTF-8" Then
-                                E = System.Text.Encoding.UTF8
+                                lastEncoding = System.Text.Encoding.UTF8
                             End If
                             'Save
                             If Doclocation = "" Then
                                 If My.MySettings.Default.DoNotShowEncoding = True Then
-                                    Encoding = E
+                                    Encoding = lastEncoding
                                     If My.MySettings.Default.UseLanguageFile = True Then
                                         INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
                                         SaveFileDialog1.Title = INIControl.INIControl.ReadINI("Messages", "SaveAs", "", 1024)
@@ -57,13 +58,13 @@ Partial Public Class Form1
                                 If System.IO.Path.GetExtension(Doclocation).ToLower = ".qpf" Then
                                     ' The file is overwritten (append False), and this path always
                                     ' writes with the system ANSI encoding. The LastEncoding value
-                                    ' held in E is not applied here.
+                                    ' held in lastEncoding is not applied here.
                                     Dim SR As New StreamWriter(Doclocation, False, System.Text.Encoding.Default)
                                     SR.Write(Encryptions.Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY"))
                                     SR.Close() 'Close the StreamWriter
                                     Modified = False
                                 Else
-                                    Dim SR As New StreamWriter(Doclocation, False, E)
+                                    Dim SR As New StreamWriter(Doclocation, False, lastEncoding)
                                     SR.Write(TextBox1.Text)
                                     SR.Close() 'Close the StreamWriter
                                     Modified = False
@@ -160,26 +161,26 @@ Partial Public Class Form1
                 End Select
             Else
                 'Here, we will use English (United Kingdom) (Default language)
-                Select Case Vdio.Show
+                Select Case SaveChangesDialog.Show
                     Case LukeSw.Windows.Forms.VDialogResult.Yes
                         Try
-                            Dim E As System.Text.Encoding = System.Text.Encoding.Default
+                            Dim lastEncoding As System.Text.Encoding = System.Text.Encoding.Default
                             If My.MySettings.Default.LastEncoding = "ANSI" Then
-                                E = System.Text.Encoding.Default
+                                lastEncoding = System.Text.Encoding.Default
                             ElseIf My.MySettings.Default.LastEncoding = "Unicode" Then
-                                E = System.Text.Encoding.Unicode
+                                lastEncoding = System.Text.Encoding.Unicode
                             ElseIf My.MySettings.Default.LastEncoding = "Unicode big endian" Then
-                                E = System.Text.Encoding.BigEndianUnicode
+                                lastEncoding = System.Text.Encoding.BigEndianUnicode
                             ElseIf My.MySettings.Default.LastEncoding = "UTF-8" Then
-                                E = System.Text.Encoding.UTF8
+                                lastEncoding = System.Text.Encoding.UTF8
                             End If
                             ' In this branch Encoding always follows LastEncoding, whether or not
                             ' a file name has to be asked for.
-                            Encoding = E
+                            Encoding = lastEncoding
                             If Doclocation = "" Then
                                 'Lists the encoding list.
                                 If My.MySettings.Default.DoNotShowEncoding = True Then
-                                    Encoding = E
+                                    Encoding = lastEncoding
                                     If My.MySettings.Default.UseLanguageFile = True Then
                                         INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
                                         SaveFileDialog1.Title = INIControl.INIControl.ReadINI("Messages", "SaveAs", "", 1024)
@@ -192,17 +193,17 @@ Partial Public Class Form1
                                 End If
                             Else
                                 ' For a file that already has a location, an encrypted file is written
-                                ' with E only when DoNotShowEncoding is True, and otherwise with the
-                                ' system ANSI encoding, as in the language-file branch.
+                                ' with lastEncoding only when DoNotShowEncoding is True, and otherwise
+                                ' with the system ANSI encoding, as in the language-file branch.
                                 If My.MySettings.Default.DoNotShowEncoding = True Then
                                     If System.IO.Path.GetExtension(Doclocation).ToLower = ".qpf" Then
                                         'Encrypt the data before saving
-                                        Dim SR As New StreamWriter(Doclocation, False, E)
+                                        Dim SR As New StreamWriter(Doclocation, False, lastEncoding)
                                         SR.Write(Encryptions.Encrypt(TextBox1.Text, "YOUR_ENCRYPTION_KEY"))
                                         SR.Close() 'Close the StreamWriter
                                         Modified = False
                                     Else
-                                        Dim SR As New StreamWriter(Doclocation, False, E)
+                                        Dim SR As New StreamWriter(Doclocation, False, lastEncoding)
                                         SR.Write(TextBox1.Text)
                                         SR.Close() 'Close the StreamWriter
                                         Modified = False
@@ -214,7 +215,7 @@ Partial Public Class Form1
                                         SR.Close() 'Close the StreamWriter
                                         Modified = False
                                     Else
-                                        Dim SR As New StreamWriter(Doclocation, False, E)
+                                        Dim SR As New StreamWriter(Doclocation, False, lastEncoding)
                                         SR.Write(TextBox1.Text)
                                         SR.Close() 'Close the StreamWriter
                                         Modified = False
@@ -298,7 +299,7 @@ Partial Public Class Form1
                 'End of language translation section
             End If
             '-----------------------------
-            Me.TopMost = _p
+            Me.TopMost = _wasTopMost
             StayAboveAll.Checked = TopMost
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile = True Then
@@ -314,15 +315,15 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub SaveAsMenu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsMenu.Click
         Try
-            Dim _et As System.Text.Encoding = System.Text.Encoding.Default
+            Dim lastEncoding As System.Text.Encoding = System.Text.Encoding.Default
             If My.MySettings.Default.LastEncoding = "ANSI" Then
-                _et = System.Text.Encoding.Default
+                lastEncoding = System.Text.Encoding.Default
             ElseIf My.MySettings.Default.LastEncoding = "Unicode" Then
-                _et = System.Text.Encoding.Unicode
+                lastEncoding = System.Text.Encoding.Unicode
             ElseIf My.MySettings.Default.LastEncoding = "Unicode big endian" Then
-                _et = System.Text.Encoding.BigEndianUnicode
+                lastEncoding = System.Text.Encoding.BigEndianUnicode
             ElseIf My.MySettings.Default.LastEncoding = "UTF-8" Then
-                _et = System.Text.Encoding.UTF8
+                lastEncoding = System.Text.Encoding.UTF8
             End If
             If My.MySettings.Default.UseLanguageFile = True Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
@@ -333,7 +334,7 @@ Partial Public Class Form1
             ' With DoNotShowEncoding, Encoding is taken straight from LastEncoding before the
             ' dialog opens. Otherwise Encoding is left as it is and ChooseEncoding is shown.
             If My.MySettings.Default.DoNotShowEncoding = True Then
-                Encoding = _et
+                Encoding = lastEncoding
                 SaveFileDialog1.ShowDialog(Me)
             Else
                 ChooseEncoding.ShowDialog(Me)
@@ -478,15 +479,15 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub SaveDocumentAs()
         Try
-            Dim _et As System.Text.Encoding = System.Text.Encoding.Default
+            Dim lastEncoding As System.Text.Encoding = System.Text.Encoding.Default
             If My.MySettings.Default.LastEncoding = "ANSI" Then
-                _et = System.Text.Encoding.Default
+                lastEncoding = System.Text.Encoding.Default
             ElseIf My.MySettings.Default.LastEncoding = "Unicode" Then
-                _et = System.Text.Encoding.Unicode
+                lastEncoding = System.Text.Encoding.Unicode
             ElseIf My.MySettings.Default.LastEncoding = "Unicode big endian" Then
-                _et = System.Text.Encoding.BigEndianUnicode
+                lastEncoding = System.Text.Encoding.BigEndianUnicode
             ElseIf My.MySettings.Default.LastEncoding = "UTF-8" Then
-                _et = System.Text.Encoding.UTF8
+                lastEncoding = System.Text.Encoding.UTF8
             End If
             If My.MySettings.Default.UseLanguageFile = True Then
                 INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
@@ -495,7 +496,7 @@ Partial Public Class Form1
                 SaveFileDialog1.Title = "Save As..."
             End If
             If My.MySettings.Default.DoNotShowEncoding = True Then
-                Encoding = _et
+                Encoding = lastEncoding
                 SaveFileDialog1.ShowDialog(Me)
             Else
                 ChooseEncoding.ShowDialog(Me)

@@ -13,7 +13,7 @@ Partial Public Class Form1
     Public Newdoc As Boolean = False
     Public Opendoc As Boolean = False
     Public Closingform As Boolean = False
-    Public Ps As New SaveFileDialog
+    Public ExportDialog As New SaveFileDialog
 
     Public Sub New()
         InitializeComponent()
@@ -58,10 +58,10 @@ Partial Public Class Form1
                         ChooseEncoding.ShowDialog(Me)
                     End If
                 Else
-                    Dim x As New System.IO.StreamWriter(Doclocation, False, encode)
-                    x.Write(TextBox1.Text)
-                    x.AutoFlush = True
-                    x.Close()
+                    Dim sw As New System.IO.StreamWriter(Doclocation, False, encode)
+                    sw.Write(TextBox1.Text)
+                    sw.AutoFlush = True
+                    sw.Close()
                     Modified = False
                 End If
             End If
@@ -73,29 +73,29 @@ Partial Public Class Form1
     Sub Fullscreen()
         Try
             If FullScreenItem.Checked = True Then
-                s = Size
-                q = Location
+                _restoreSize = Size
+                _restoreLocation = Location
                 If WindowState = FormWindowState.Maximized Then
-                    o = True
+                    _restoreMaximized = True
                 ElseIf WindowState = FormWindowState.Normal Then
-                    o = False
+                    _restoreMaximized = False
                 End If
             End If
             If FullScreenItem.Checked = False Then
-                fs = False
+                _fullScreen = False
                 FullScreenMenu.Checked = False
                 WindowState = FormWindowState.Normal
                 FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
-                If o = True Then
+                If _restoreMaximized = True Then
                     WindowState = FormWindowState.Maximized
                 Else
-                    Location = q
-                    Size = s
+                    Location = _restoreLocation
+                    Size = _restoreSize
                 End If
                 StayAboveAll.Checked = False
                 Me.TopMost = False
             Else
-                fs = True
+                _fullScreen = True
                 FullScreenMenu.Checked = True
                 WindowState = FormWindowState.Normal
                 FormBorderStyle = Windows.Forms.FormBorderStyle.None
@@ -108,7 +108,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private _p As Boolean = False
+    Private _wasTopMost As Boolean = False
     Dim found As Integer = -1
 
     Private Sub ExitMenu_Click(sender As System.Object, e As System.EventArgs)
@@ -181,12 +181,12 @@ Partial Public Class Form1
     End Sub
 
 
-    Private fs As Boolean = False
+    Private _fullScreen As Boolean = False
     Private Sub Form1_Move(sender As Object, e As System.EventArgs) Handles Me.Move
         Try
 
 
-            Locations = Location
+            WindowLocation = Location
         Catch ex As Exception
             ErrorMessage(ex)
         End Try
@@ -194,7 +194,7 @@ Partial Public Class Form1
 
     Private Sub Form1_ResizeEnd(sender As Object, e As System.EventArgs) Handles Me.ResizeEnd
         Try
-            Sizee = Size
+            WindowSize = Size
         Catch ex As Exception
             ErrorMessage(ex)
         End Try
@@ -351,7 +351,7 @@ Partial Public Class Form1
         Me.FindCommand()
     End Sub
     Private Sub FullScreenMenu_Click(sender As System.Object, e As System.EventArgs) Handles FullScreenMenu.Click
-        If fs = True Then
+        If _fullScreen = True Then
             FullScreenItem.Checked = False
             Me.Fullscreen()
         Else

@@ -44,11 +44,11 @@ Partial Public Class Form1
     Friend WithEvents NewWindowMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RunAsQuickPadMenu As System.Windows.Forms.ToolStripMenuItem
-    Public Locations As System.Drawing.Point
-    Public Sizee As System.Drawing.Size
-    Dim q As System.Drawing.Point
-    Dim s As System.Drawing.Size
-    Dim o As Boolean
+    Public WindowLocation As System.Drawing.Point
+    Public WindowSize As System.Drawing.Size
+    Dim _restoreLocation As System.Drawing.Point
+    Dim _restoreSize As System.Drawing.Size
+    Dim _restoreMaximized As Boolean
 
     ''' <summary>
     ''' The debugger steps over this method by default instead of stopping inside it.

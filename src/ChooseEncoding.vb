@@ -12,12 +12,12 @@ Public Class ChooseEncoding
             ' Index 0 is ANSI, the recommended item. Every SelectedIndex branch below depends on
             ' the item order set in the designer.
             ComboBox1.SelectedIndex = 0
-        Catch rx As Exception
+        Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile = True Then
                 Call INIControl.INIControl.SelectINI(My.MySettings.Default.LanguageFileLocation)
-                MsgBox(rx.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, INIControl.INIControl.ReadINI("Messages", "ErrorMessageTitle", "", 1024))
             Else
-                MsgBox(rx.Message, MsgBoxStyle.Exclamation, "ERROR!")
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "ERROR!")
             End If
         End Try
     End Sub

@@ -1,7 +1,7 @@
 Public Class DownloadLanugageFile
-    Private ReadOnly _rr As New ArrayList()
-    Dim _ss, _lf As String
-    Private ReadOnly _fileDownloaders As New FileDownloader(False)
+    Private ReadOnly _languageUrls As New ArrayList()
+    Dim _languageEntry, _languageListFile As String
+    Private ReadOnly _fileDownloader As New FileDownloader(False)
 
     Private Sub DownloadLanugageFile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -14,8 +14,8 @@ Public Class DownloadLanugageFile
             PictureBox1.Enabled = False
             downloader.Files.Add(New FileDownloader.FileInfo("http://www.downloads.example/QuickPad Languages/Languages.ini"))
             downloader.LocalDirectory = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\"
-            _lf = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name
-            AddHandler downloader.FileDownloadSucceeded, AddressOf LoadDownloadStarted
+            _languageListFile = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name
+            AddHandler downloader.FileDownloadSucceeded, AddressOf LanguageListDownloaded
             If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name) Then
                 My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\DownloadLanguageFiles\" & downloader.CurrentFile.Name)
             End If
@@ -30,17 +30,17 @@ Public Class DownloadLanugageFile
         End Try
     End Sub
 
-    Sub LoadDownloadStarted()
+    Sub LanguageListDownloaded()
         Try
             SelectLanguage.Items.Clear()
-            _rr.Clear()
-            Dim b() As String
-            b = ReadIni.GetAllKeysInIniFileSection("Languages", _lf)
-            For i = 0 To b.Length - 1
-                _ss = String.Format("{0:S}", b(i))
-                Dim k() As String = Split(_ss, "=")
-                SelectLanguage.Items.Add(k(0))
-                _rr.Add(k(1))
+            _languageUrls.Clear()
+            Dim entries() As String
+            entries = ReadIni.GetAllKeysInIniFileSection("Languages", _languageListFile)
+            For i = 0 To entries.Length - 1
+                _languageEntry = entries(i)
+                Dim nameAndUrl() As String = Split(_languageEntry, "=")
+                SelectLanguage.Items.Add(nameAndUrl(0))
+                _languageUrls.Add(nameAndUrl(1))
             Next
             SelectLanguage.SelectedIndex = 0
             DownloadButton.Enabled = True
@@ -62,13 +62,13 @@ Public Class DownloadLanugageFile
             CancelButton.Enabled = True
             DownloadButton.Enabled = True
             SelectLanguage.Enabled = True
-            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloaders.Files(0).Name) Then
-                My.MySettings.Default.LanguageFileLocation = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloaders.Files(0).Name
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloader.Files(0).Name) Then
+                My.MySettings.Default.LanguageFileLocation = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloader.Files(0).Name
             End If
             My.MySettings.Default.UseLanguageFile = True
             My.MySettings.Default.Save()
             My.MySettings.Default.Reload()
-            LoadLanguage.LoadLanguageFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloaders.Files(0).Name)
+            LoadLanguage.LoadLanguageFile(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\" & _fileDownloader.Files(0).Name)
             Call Me.Close()
         Catch ex As Exception
             If My.MySettings.Default.UseLanguageFile = True Then
@@ -82,25 +82,25 @@ Public Class DownloadLanugageFile
 
     Private Sub DownloadButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadButton.Click
         Try
-            _fileDownloaders.Files.Clear()
+            _fileDownloader.Files.Clear()
             If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
                 My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
             End If
-            _fileDownloaders.Files.Add(New FileDownloader.FileInfo(_rr(SelectLanguage.SelectedIndex).ToString()))
-            RemoveHandler _fileDownloaders.FileDownloadSucceeded, AddressOf ProgressDone
-            AddHandler _fileDownloaders.FileDownloadSucceeded, AddressOf ProgressDone
-            RemoveHandler _fileDownloaders.FileDownloadFailed, AddressOf DownloadFailed
-            AddHandler _fileDownloaders.FileDownloadFailed, AddressOf DownloadFailed
-            _fileDownloaders.LocalDirectory = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\"
+            _fileDownloader.Files.Add(New FileDownloader.FileInfo(_languageUrls(SelectLanguage.SelectedIndex).ToString()))
+            RemoveHandler _fileDownloader.FileDownloadSucceeded, AddressOf ProgressDone
+            AddHandler _fileDownloader.FileDownloadSucceeded, AddressOf ProgressDone
+            RemoveHandler _fileDownloader.FileDownloadFailed, AddressOf DownloadFailed
+            AddHandler _fileDownloader.FileDownloadFailed, AddressOf DownloadFailed
+            _fileDownloader.LocalDirectory = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\"
             If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
                 My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
             End If
-            If _fileDownloaders.CanStart = True Then
+            If _fileDownloader.CanStart = True Then
 
                 If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\") Then
                     My.Computer.FileSystem.DeleteDirectory(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData + "\QuickPad\LanguageFiles\", FileIO.DeleteDirectoryOption.DeleteAllContents)
                 End If
-                _fileDownloaders.Start()
+                _fileDownloader.Start()
                 DownloadButton.Enabled = False
                 SelectLanguage.Enabled = False
                 CancelButton.Enabled = False

@@ -1,6 +1,5 @@
 Imports wyDay.Controls
 Imports System.ComponentModel
-Imports VDialog
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 

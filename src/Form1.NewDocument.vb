@@ -3,9 +3,7 @@ Imports System.Drawing.Printing
 
 Imports System.Security.Cryptography
 Imports System.Runtime.Serialization.Formatters.Binary
-Imports OfficePickers
 Imports System.IO
-Imports QuickPad.OptionsFrm
 Imports Microsoft.Win32
 Imports INIControl.INIControl
 Imports LukeSw.Windows.Forms

@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Drawing.Printing
-Imports OfficePickers.ColorPicker
 Imports System.ComponentModel
 Imports Microsoft
 Imports Microsoft.Win32
